@@ -1,0 +1,50 @@
+Partial Class MD2xp
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBoxHomeOffsetM5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUnitValueM5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUnitNameM5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxPositionPM5 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBoxHomeDirM4 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBoxBacklashM4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxSlopeM4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMaxSpeedM4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMinSpeedM4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxLimitRM4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxLimitFM4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxHomeOffsetM4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUnitValueM4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUnitNameM4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxPositionPM4 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBoxHomeDirM3 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBoxBacklashM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxSlopeM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMaxSpeedM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMinSpeedM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxLimitRM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxLimitFM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxHomeOffsetM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUnitValueM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUnitNameM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxPositionPM3 As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBoxHomeDirM2 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBoxBacklashM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxSlopeM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMaxSpeedM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxMinSpeedM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxLimitRM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxLimitFM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxHomeOffsetM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUnitValueM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxUnitNameM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxPositionPM2 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelPortAddress As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxMoveMotors As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelNameDisplayM1 As System.Windows.Forms.Label
+    Friend WithEvents LabelPositions As System.Windows.Forms.Label
+    Friend WithEvents LabelUnits As System.Windows.Forms.Label
+    Friend WithEvents LabelDistance As System.Windows.Forms.Label
+    Friend WithEvents LabelNameDisplayM4 As System.Windows.Forms.Label
+    Friend WithEvents LabelNameDisplayM3 As System.Windows.Forms.Label
+    Friend WithEvents LabelNameDisplayM2 As System.Windows.Forms.Label
+End Class
