@@ -94,14 +94,14 @@ Partial Public Class MD2xp
         ' 2.1 s move then gives 476.19 SPS, shown as an error of Int(47.6)/10 = 4.7%.
         MD2TARGET(1) = Int(MD2MINSPEED(1) * StepTime)
         If MD2TARGET(1) < 2 Then MD2TARGET(1) = 2
-        TimeStart = Timer
+        TimeStart = Microsoft.VisualBasic.Timer
         ' Timer steps in coarse ticks, so the busy wait starts timing on a tick edge and makes the
         ' measured time less uneven.
-        Do Until TimeStart <> Timer 'sync to timer edge
+        Do Until TimeStart <> Microsoft.VisualBasic.Timer 'sync to timer edge
         Loop
-        TimeStart = Timer
+        TimeStart = Microsoft.VisualBasic.Timer
         MD2MOVE()
-        TimeStop = Timer
+        TimeStop = Microsoft.VisualBasic.Timer
         CalSpeed = MD2TARGET(1) / (TimeStop - TimeStart)
         Mesg &= "Status: " & MD2STATUS & vbNewLine
         Mesg &= "Steps: " & MD2TARGET(1) & vbNewLine
@@ -139,12 +139,12 @@ Partial Public Class MD2xp
                 MD2SLOPE(1) = 0
                 MD2MOVETYPE = "R"
                 'wait for start of timer tick
-                TimeStart = Timer
-                Do Until TimeStart <> Timer
+                TimeStart = Microsoft.VisualBasic.Timer
+                Do Until TimeStart <> Microsoft.VisualBasic.Timer
                 Loop
-                TimeStart = Timer
+                TimeStart = Microsoft.VisualBasic.Timer
                 MD2MOVE()
-                TimeStop = Timer
+                TimeStop = Microsoft.VisualBasic.Timer
                 CalSpeed = MD2TARGET(1) / (TimeStop - TimeStart)
                 ' Correction is measured speed over table speed, so the entry becomes the measured
                 ' speed. For example, an entry of 1000 moves 2000 steps; if that takes 2.5 s, it

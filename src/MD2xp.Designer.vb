@@ -43,4 +43,37 @@ Partial Class MD2xp
     Friend WithEvents TextBoxMinSpeedM5 As System.Windows.Forms.TextBox
     Friend WithEvents TextBoxLimitRM5 As System.Windows.Forms.TextBox
     Friend WithEvents TextBoxLimitFM5 As System.Windows.Forms.TextBox
+    Private components As System.ComponentModel.IContainer
+    Friend ManualFlag12, ManualFlag34, ManualFlag56 As Boolean
+    Friend WithEvents CheckBoxEnabled12 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxEnabled34 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxEnabled56 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxOut11 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxOut12 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxOut21 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxOut22 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxOut31 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxOut32 As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelForward As System.Windows.Forms.Label
+    Friend WithEvents LabelHome As System.Windows.Forms.Label
+    Friend WithEvents LabelReverse As System.Windows.Forms.Label
+    Friend WithEvents LabelOutputs As System.Windows.Forms.Label
+    Friend WithEvents LabelMotorNumberM1 As System.Windows.Forms.Label
+    Friend WithEvents LabelMotorNumberM2 As System.Windows.Forms.Label
+    Friend WithEvents LabelMotorNumberM3 As System.Windows.Forms.Label
+    Friend WithEvents LabelMotorNumberM4 As System.Windows.Forms.Label
+    Friend WithEvents LabelMotorNumberM5 As System.Windows.Forms.Label
+    Friend WithEvents LabelMotorNumberM6 As System.Windows.Forms.Label
+    Friend WithEvents LabelNameDisplayM5 As System.Windows.Forms.Label
+    Friend WithEvents LabelNameDisplayM6 As System.Windows.Forms.Label
+    Friend WithEvents LabelUnitsDisplayM1 As System.Windows.Forms.Label
+    Friend WithEvents LabelUnitsDisplayM2 As System.Windows.Forms.Label
+    Friend WithEvents LabelUnitsDisplayM3 As System.Windows.Forms.Label
+    Friend WithEvents LabelUnitsDisplayM4 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxPositionM1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxPositionM2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxPositionM3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxPositionM4 As System.Windows.Forms.TextBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
 End Class

@@ -9,9 +9,9 @@ Partial Public Class MD2xp
     Dim Vers As String = "V2.0.6"
     Dim CleanedUp As Boolean = False
     Dim SequenceUnsaved As Boolean = False
-    Dim ParametersUnsaved As Boolean = False
+    Friend ParametersUnsaved As Boolean = False
 
-    Dim PortAddress(0 To 3) As Integer
+    Friend PortAddress(0 To 3) As Integer
 
     Public C4Port As New System.IO.Ports.SerialPort
 

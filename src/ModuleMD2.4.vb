@@ -17,8 +17,8 @@ Partial Module ModuleMD2
                     Dim StartTime As Single
                     ' Timer counts seconds as a Single, so this busy-waits about 0.2 s between the
                     ' two control-register writes.
-                    StartTime = Timer + 0.2
-                    Do Until Timer > StartTime
+                    StartTime = Microsoft.VisualBasic.Timer + 0.2
+                    Do Until Microsoft.VisualBasic.Timer > StartTime
                     Loop
                     Out(MD2PORT12 + 2, 12)
                     MD2STATUS = "O"
@@ -98,8 +98,8 @@ Partial Module ModuleMD2
                 If MD2PORT34 <> 0 Then
                     Out(MD2PORT34 + 2, 4)
                     Dim StartTime As Single
-                    StartTime = Timer + 0.2
-                    Do Until Timer > StartTime
+                    StartTime = Microsoft.VisualBasic.Timer + 0.2
+                    Do Until Microsoft.VisualBasic.Timer > StartTime
                     Loop
                     Out(MD2PORT34 + 2, 12)
                     MD2STATUS = "O"
@@ -171,8 +171,8 @@ Partial Module ModuleMD2
                 If MD2PORT56 <> 0 Then
                     Out(MD2PORT56 + 2, 4)
                     Dim StartTime As Single
-                    StartTime = Timer + 0.2
-                    Do Until Timer > StartTime
+                    StartTime = Microsoft.VisualBasic.Timer + 0.2
+                    Do Until Microsoft.VisualBasic.Timer > StartTime
                     Loop
                     Out(MD2PORT56 + 2, 12)
                     MD2STATUS = "O"

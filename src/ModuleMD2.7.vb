@@ -350,11 +350,11 @@ Partial Module ModuleMD2
             Else
 
                 'Set tempTime At
-                MD2TIMETEMP = Timer
+                MD2TIMETEMP = Microsoft.VisualBasic.Timer
                 ' Timer counts seconds since midnight. For example, "SLEEP2.5" spins until Timer
                 ' passes the start value plus 2.5, blocking this thread the whole time.
                 Do
-                Loop Until Timer > (MD2TIMETEMP + Val(Right(MD2CMD, Len(MD2CMD) - 5)))
+                Loop Until Microsoft.VisualBasic.Timer > (MD2TIMETEMP + Val(Right(MD2CMD, Len(MD2CMD) - 5)))
 
             End If
             MD2STATUS = "O" 'reset the sequence pointer to see if we have another command here...

@@ -9,12 +9,6 @@ Module ModuleMD2
     Public MD2C4CONNECTOR12 As String
     Public MD2C4CONNECTOR34 As String
     Public MD2C4CONNECTOR56 As String
-    Public MD2MAXSPEED() As Single
-    Public MD2MINSPEED() As Single
-    Public MD2SLOPE() As Single
-    Public MD2C4COM12 As SerialPort
-    Public MD2C4COM34 As SerialPort
-    Public MD2C4COM56 As SerialPort
 
     ''' <summary>
     ''' M from 1 to 6 picks the controller pair and also indexes the speed arrays directly, so they

@@ -2,7 +2,7 @@ Partial Module ModuleMD2
     Declare Function Inp Lib "inpout32.dll" Alias "Inp32" (ByVal PortAddress As Integer) As Integer
     Declare Sub Out Lib "inpout32.dll" Alias "Out32" (ByVal PortAddress As Integer, ByVal Value As Integer)
 
-    Private Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Long) As Integer
+    Declare Function GetAsyncKeyState Lib "user32" (ByVal vKey As Long) As Integer
 
     Public MD2INTERRUPTS, MD2ENABLED12, MD2ENABLED34, MD2ENABLED56, MD2HOLD, MD2OUTPUTCODE, MD2POINTER, MD2MOTOR As Integer
     Public MD2NUMBER, MD2CHAR, MD2STATUS, MD2MOVETYPE, MD2STEPTYPE, MD2COMMAND, MD2CMD, MD2SEQUENCE, MD2PARFILE, MD2SEQFILE, MD2CALFILE As String
@@ -78,14 +78,14 @@ Partial Module ModuleMD2
             MD2POSITION(1) = 0
             MD2DELAY1 = 2 ^ MD2FILE
             MD2MAXSPEED(1) = MD2DELAY1
-            MD2LASTTIMER = Timer
-            While (MD2LASTTIMER = Timer)
+            MD2LASTTIMER = Microsoft.VisualBasic.Timer
+            While (MD2LASTTIMER = Microsoft.VisualBasic.Timer)
             End While
-            MD2LASTTIMER = Timer
+            MD2LASTTIMER = Microsoft.VisualBasic.Timer
             MD2MOVE()
             ' Timer counts seconds since midnight, but these Long variables hold it rounded, so
             ' elapsed times are whole seconds.
-            MD2TIMER = Timer
+            MD2TIMER = Microsoft.VisualBasic.Timer
             If MD2TIMER <> MD2LASTTIMER Then
                 MD2VELOCITY1 = MD2TARGET(1) / (MD2TIMER - MD2LASTTIMER)
             End If
