@@ -1,0 +1,56 @@
+Imports System.Reflection
+
+''' <summary>
+''' Reaches the program the way a user does: its main window is the My.Forms default instance that
+''' Main runs and the dialogs talk to, shown once for all tests.
+''' </summary>
+Friend Module App
+    Private Started As Boolean
+
+    Function Main() As Global.MD2xp.MD2xp
+        Dim Form = Global.MD2xp.My.MyProject.Forms.MD2xp
+        If Not Started Then
+            Started = True
+            Environment.CurrentDirectory = Application.StartupPath
+            Form.Show()
+            Application.DoEvents()
+        End If
+        Return Form
+    End Function
+
+    ''' <summary>Raises the control's Click event, as a mouse click does.</summary>
+    Sub Click(ByVal Target As Control)
+        Target.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
+    End Sub
+End Module
+
+''' <summary>
+''' Answers every message box the program shows while it is in use, and keeps each box's caption and
+''' text.
+''' </summary>
+Friend Class MessageBoxes
+    Implements IDisposable
+
+    Public ReadOnly Seen As New List(Of String)
+    Private ReadOnly Answer As DialogResult
+    Private WithEvents Ticker As New Timer With {.Interval = 50}
+
+    Sub New(Optional ByVal Answer As DialogResult = DialogResult.OK)
+        Me.Answer = Answer
+        Ticker.Start()
+    End Sub
+
+    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        For Each Box As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Box.GetType().Name = "MessageBoxForm" AndAlso Box.DialogResult = DialogResult.None Then
+                Dim Text = Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box)
+                Seen.Add(Box.Text & ": " & Text)
+                Box.DialogResult = Answer
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ticker.Dispose()
+    End Sub
+End Class
