@@ -90,7 +90,7 @@ Partial Public Class MD2xp
             ' A zero in MD2VELOCITY(0) is taken as "not calibrated". The calibrate button is
             ' greyed and clicked automatically.
             ButtonControlCalibrate.ForeColor = Color.Gray
-            ButtonControlCalibrate.PerformClick()
+            ButtonControlCalibrate_Click(ButtonControlCalibrate, e)
         End If
         ' At most one message is shown, in this order of priority. When all three port addresses
         ' are 0, neither the calibration message nor the parameter-file message appears.
@@ -340,7 +340,8 @@ Partial Public Class MD2xp
     ''' the motor and the direction.
     ''' </summary>
     Private Sub MoveMotor(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
-    ButtonReverseM6.Click, ButtonReverseM5.Click
+    ButtonReverseM6.Click, ButtonReverseM5.Click, ButtonReverseM4.Click, ButtonReverseM3.Click, ButtonReverseM2.Click, ButtonReverseM1.Click, _
+    ButtonForwardM6.Click, ButtonForwardM5.Click, ButtonForwardM4.Click, ButtonForwardM3.Click, ButtonForwardM2.Click, ButtonForwardM1.Click
 
         Dim TempMoveType As String
         ' MD2MOVETYPE is forced to "R" for the jog and restored at the end. This keeps the setting
@@ -426,7 +427,7 @@ Partial Public Class MD2xp
     End Sub
 
     Private Sub ButtonHome_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
-    ButtonHomeM6.Click
+    ButtonHomeM6.Click, ButtonHomeM5.Click, ButtonHomeM4.Click, ButtonHomeM3.Click, ButtonHomeM2.Click, ButtonHomeM1.Click
 
         ' The motor number is the last character of the button name: "ButtonHomeM3" gives 3. This
         ' only works for names ending in a single digit from 1 to 6. A non-digit would give 0.

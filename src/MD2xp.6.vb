@@ -173,7 +173,7 @@ Partial Public Class MD2xp
     End Sub
 
     '.....Output checkboxes
-    Private Sub CheckBoxOut11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxOut11_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOut11.CheckedChanged
         ' The output code is the board digit, then the output digit, then the state digit. For
         ' example, CheckBoxOut11 checked gives 111 (output 11 on) and unchecked gives 110.
         If CheckBoxOut11.Checked Then
@@ -200,7 +200,7 @@ Partial Public Class MD2xp
         ShowStatus(MD2STATUS)
     End Sub
 
-    Private Sub CheckBoxOut12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxOut12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOut12.CheckedChanged
         If CheckBoxOut12.Checked Then
             CheckBoxOutput12.Checked = True
             MD2OUTPUTCODE = 121
@@ -221,7 +221,7 @@ Partial Public Class MD2xp
         ShowStatus(MD2STATUS)
     End Sub
 
-    Private Sub CheckBoxOut21_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxOut21_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOut21.CheckedChanged
         If CheckBoxOut21.Checked Then
             CheckBoxOutput21.Checked = True
             MD2OUTPUTCODE = 211
@@ -242,7 +242,7 @@ Partial Public Class MD2xp
         ShowStatus(MD2STATUS)
     End Sub
 
-    Private Sub CheckBoxOut22_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxOut22_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOut22.CheckedChanged
         If CheckBoxOut22.Checked Then
             CheckBoxOutput22.Checked = True
             MD2OUTPUTCODE = 221
@@ -263,7 +263,7 @@ Partial Public Class MD2xp
         ShowStatus(MD2STATUS)
     End Sub
 
-    Private Sub CheckBoxOut31_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxOut31_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOut31.CheckedChanged
         If CheckBoxOut31.Checked Then
             CheckBoxOutput31.Checked = True
             MD2OUTPUTCODE = 311
@@ -284,7 +284,7 @@ Partial Public Class MD2xp
         ShowStatus(MD2STATUS)
     End Sub
 
-    Private Sub CheckBoxOut32_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxOut32_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOut32.CheckedChanged
         If CheckBoxOut32.Checked Then
             CheckBoxOutput32.Checked = True
             MD2OUTPUTCODE = 321
@@ -389,7 +389,7 @@ Partial Public Class MD2xp
     End Sub
 
     '.....Motor enabled checkboxes
-    Private Sub CheckBoxEnabled12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxEnabled12_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxEnabled12.CheckedChanged
         ' ManualFlag12 is set only while the box is being unchecked after a failure. It stops that
         ' change from re-entering this handler and calling MD2OFF.
         If ManualFlag12 = True Then Exit Sub
@@ -421,7 +421,7 @@ Partial Public Class MD2xp
         End If
     End Sub
 
-    Private Sub CheckBoxEnabled34_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxEnabled34_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxEnabled34.CheckedChanged
         If ManualFlag34 = True Then Exit Sub
         MD2MOTOR = 34
         CheckBoxOutput21.Checked = False 'reset output checkboxes
@@ -445,7 +445,7 @@ Partial Public Class MD2xp
         End If
     End Sub
 
-    Private Sub CheckBoxEnabled56_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxEnabled56_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxEnabled56.CheckedChanged
         If ManualFlag56 = True Then Exit Sub
         MD2MOTOR = 56
         CheckBoxOutput31.Checked = False 'reset output checkboxes

@@ -193,6 +193,7 @@ Partial Public Class MD2xp
         ShowStatus("Please wait 15 seconds while calibrating motor speeds.  Motors will not move . . . . .")
         ' DoEvents lets the wait message paint before the status is replaced.
         Application.DoEvents()
+        md2calibrate()
         ShowStatus("Calibration Done")
         Cursor = Cursors.Default
         SetForms()

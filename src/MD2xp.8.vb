@@ -87,7 +87,7 @@ Partial Public Class MD2xp
 
     End Sub
 
-    Private Sub LabelParameterFile_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub LabelParameterFile_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelParameterFile.MouseClick
 
         Clipboard.SetText(LabelParameterFile.Text)
 

@@ -21,7 +21,9 @@ Partial Module ModuleMD2
                     Do Until Microsoft.VisualBasic.Timer > StartTime
                     Loop
                     Out(MD2PORT12 + 2, 12)
+                    MD2ENABLED12 = 0
                     MD2STATUS = "O"
+                    If MD2C4PORT12 = "" Then Exit Sub
                 End If
 
                 If MD2C4PORT12 <> "" Then
@@ -102,7 +104,9 @@ Partial Module ModuleMD2
                     Do Until Microsoft.VisualBasic.Timer > StartTime
                     Loop
                     Out(MD2PORT34 + 2, 12)
+                    MD2ENABLED34 = 0
                     MD2STATUS = "O"
+                    If MD2C4PORT34 = "" Then Exit Sub
                 End If
 
                 If MD2C4PORT34 <> "" Then
@@ -175,7 +179,9 @@ Partial Module ModuleMD2
                     Do Until Microsoft.VisualBasic.Timer > StartTime
                     Loop
                     Out(MD2PORT56 + 2, 12)
+                    MD2ENABLED56 = 0
                     MD2STATUS = "O"
+                    If MD2C4PORT56 = "" Then Exit Sub
                 End If
 
                 If MD2C4PORT56 <> "" Then

@@ -5,7 +5,8 @@
  * been written) also reports the two home switches: each motor's position is counted from the
  * step patterns written to its nibble of the data port (odd motor low nibble and sense bit &H20,
  * even motor high nibble and &H10). A switch is closed (bit clear) while its motor is at or below
- * 0; both motors start START_STEPS steps away from it.
+ * 0; both motors start START_STEPS steps away from it. Steps count only while the board is
+ * enabled (bit 0 of the control register at base + 2, as MD2ON sets and MD2OFF clears it).
  */
 #include <string.h>
 
@@ -26,13 +27,13 @@ static int nibble_phase(int nibble)
     return -1;
 }
 
-static void count_step(int address, int motor, int nibble)
+static void count_step(int address, int motor, int nibble, int enabled)
 {
     int now = nibble_phase(nibble);
     if (now < 0) return; /* &HF: coils off, no step */
     int change = (now - phase[address][motor] + 8) % 8;
-    if (change >= 1 && change <= 3) position[address][motor]++;
-    if (change >= 5) position[address][motor]--;
+    if (enabled && change >= 1 && change <= 3) position[address][motor]++;
+    if (enabled && change >= 5) position[address][motor]--;
     phase[address][motor] = now;
 }
 
@@ -43,8 +44,9 @@ void Out32(int address, int value)
         written[address] = 1;
         position[address][0] = position[address][1] = START_STEPS;
     }
-    count_step(address, 0, value & 0xF);
-    count_step(address, 1, (value >> 4) & 0xF);
+    int enabled = port[(address + 2) & (PORTS - 1)] & 1;
+    count_step(address, 0, value & 0xF, enabled);
+    count_step(address, 1, (value >> 4) & 0xF, enabled);
     port[address] = (unsigned char)value;
 }
 

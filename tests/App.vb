@@ -18,9 +18,30 @@ Friend Module App
         Return Form
     End Function
 
+    ''' <summary>
+    ''' Sets pair 1-2 to the parallel port at &amp;H378 in the port settings dialog, leaves the
+    ''' dialog (which stores the choice), and enables the pair on the Control tab.
+    ''' </summary>
+    Sub UseParallelPair12()
+        Dim Form = Main()
+        Dim Ports = Global.MD2xp.My.MyProject.Forms.FormPorts
+        Ports.Show()
+        Ports.RadioButtonPortMD212pp.Checked = True
+        Ports.TextBoxPortAddressMD212.Text = "378"
+        Raise(Ports, "OnDeactivate")
+        Ports.Hide()
+        Form.CheckBoxEnabled12.Checked = False
+        Form.CheckBoxEnabled12.Checked = True
+    End Sub
+
+    ''' <summary>Raises an event through its protected On... method, as Windows Forms does.</summary>
+    Sub Raise(ByVal Target As Object, ByVal Method As String, Optional ByVal Args As EventArgs = Nothing)
+        Target.GetType().GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {If(Args, EventArgs.Empty)})
+    End Sub
+
     ''' <summary>Raises the control's Click event, as a mouse click does.</summary>
     Sub Click(ByVal Target As Control)
-        Target.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
+        Raise(Target, "OnClick")
     End Sub
 End Module
 
