@@ -53,7 +53,7 @@ Public Class FormC4
         Try
             ' The controller's CR line ends become CRLF so the multiline TextBox breaks lines.
             ' Read errors are ignored while the port is closed.
-            TextBoxC4.AppendText(MD2xp.C4Port.ReadExisting.Replace(vbCr, vbCrLf))
+            If MD2xp.C4Port.BytesToRead > 0 Then TextBoxC4.AppendText(MD2xp.C4Port.ReadExisting.Replace(vbCr, vbCrLf))
         Catch ex As Exception
         End Try
     End Sub
@@ -85,10 +85,10 @@ Public Class FormC4
                 ' The sleep and read throw away the reply to "wi1", so that only the reply to the
                 ' ID command is compared.
                 System.Threading.Thread.Sleep(100)
-                buffer = MD2xp.C4Port.ReadExisting
+                If MD2xp.C4Port.BytesToRead > 0 Then buffer = MD2xp.C4Port.ReadExisting
                 MD2xp.C4Port.Write("!!wi" & ComboBoxC4ID.SelectedItem & vbCr)   ' select ID
                 System.Threading.Thread.Sleep(100)
-                buffer = MD2xp.C4Port.ReadExisting()
+                buffer = If(MD2xp.C4Port.BytesToRead > 0, MD2xp.C4Port.ReadExisting(), "")
                 ' Only a reply of exactly "a" counts as success. Anything else, including an empty
                 ' reply, is shown to the user.
                 If buffer <> "a" Then
@@ -456,7 +456,7 @@ Public Class FormC4
             ' The 200 ms wait lets the version reply arrive before ReadExisting. A slower reply
             ' reads as 0.
             System.Threading.Thread.Sleep(200)
-            s = MD2xp.C4Port.ReadExisting
+            s = If(MD2xp.C4Port.BytesToRead > 0, MD2xp.C4Port.ReadExisting, "")
             ' Val reads only leading digits, so an empty or non-numeric reply gives 0, and 0 means
             ' not in bootloader.
             rs = Val(s)  'return bootloader version, =0 if not in bootloader

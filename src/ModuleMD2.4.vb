@@ -305,7 +305,7 @@ MD2B:
                                 Next
                                 ' Throws away any reply to the test bytes, so the later
                                 ' ReadTo("a") calls do not match old data.
-                                MD2C4COM12.ReadExisting()
+                                If MD2C4COM12.BytesToRead > 0 Then MD2C4COM12.ReadExisting()
                             End If
                         Catch ex As Exception
                             ' If Open had already succeeded, the port stays open, and the next
@@ -363,7 +363,7 @@ MD2B:
                                 For i = 1 To 20
                                     MD2C4COM34.Write(Chr(8))
                                 Next
-                                MD2C4COM34.ReadExisting()
+                                If MD2C4COM34.BytesToRead > 0 Then MD2C4COM34.ReadExisting()
                             End If
                         Catch ex As Exception
                             MD2STATUS = "P"
@@ -418,7 +418,7 @@ MD2B:
                                 For i = 1 To 20
                                     MD2C4COM56.Write(Chr(8))
                                 Next
-                                MD2C4COM56.ReadExisting()
+                                If MD2C4COM56.BytesToRead > 0 Then MD2C4COM56.ReadExisting()
                             End If
                         Catch ex As Exception
                             MD2STATUS = "P"

@@ -118,7 +118,7 @@ Partial Module ModuleMD2
                 MD2C4COM12.Write(MD2SENDSTRING & Chr(13)) 'activate the move... hold will then stop the sequencer by setting hold 1
                 ' ReadExisting returns only what is already buffered and discards it, so a reply
                 ' to this raw command is not left in the buffer for a later read.
-                MD2C4COM12.ReadExisting() 'ignore an error status from controller
+                If MD2C4COM12.BytesToRead > 0 Then MD2C4COM12.ReadExisting() 'ignore an error status from controller
             Catch ex As Exception
                 'if this catch happens, then the communication with the device is broken and is not talking; could be noisy environment
                 MD2STATUS = "P"
@@ -134,7 +134,7 @@ Partial Module ModuleMD2
             'send a control 434 command
             Try
                 MD2C4COM34.Write(MD2SENDSTRING & Chr(13)) 'activate the move... hold will then stop the sequencer by setting hold 1
-                MD2C4COM34.ReadExisting() 'ignore an error status from controller
+                If MD2C4COM34.BytesToRead > 0 Then MD2C4COM34.ReadExisting() 'ignore an error status from controller
             Catch ex As Exception
                 'if this catch happens, then the communication with the device is broken and is not talking; could be noisy environment
                 MD2STATUS = "P"
@@ -148,7 +148,7 @@ Partial Module ModuleMD2
             'send a control 456 command
             Try
                 MD2C4COM56.Write(MD2SENDSTRING & Chr(13)) 'activate the move... hold will then stop the sequencer by setting hold 1
-                MD2C4COM56.ReadExisting() 'ignore an error status from controller
+                If MD2C4COM56.BytesToRead > 0 Then MD2C4COM56.ReadExisting() 'ignore an error status from controller
             Catch ex As Exception
                 'if this catch happens, then the communication with the device is broken and is not talking; could be noisy environment
                 MD2STATUS = "P"
