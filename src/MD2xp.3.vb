@@ -344,11 +344,11 @@ Partial Public Class MD2xp
     ButtonForwardM6.Click, ButtonForwardM5.Click, ButtonForwardM4.Click, ButtonForwardM3.Click, ButtonForwardM2.Click, ButtonForwardM1.Click
 
         Dim TempMoveType As String
-        ' MD2MOVETYPE is forced to "R" for the jog and restored at the end. This keeps the setting
-        ' that sequences or other moves use.
-        TempMoveType = MD2MOVETYPE
 
         SetParameters()
+        ' MD2MOVETYPE is forced to "R" for the jog and restored before the forms are refreshed. This
+        ' keeps the setting that sequences or other moves use.
+        TempMoveType = MD2MOVETYPE
         ' If the name matches none of these, MD2MOTOR and its target keep their previous values.
         If sender.name = "ButtonReverseM1" Then
             ' The sign comes from the button, not from the text. Val gives 0 for non-numeric text,
@@ -401,6 +401,7 @@ Partial Public Class MD2xp
 
         MD2MOVETYPE = "R"
         MD2MOVE()       'move relative
+        MD2MOVETYPE = TempMoveType
 
         Me.Cursor = Cursors.Default
         TimerIOScan.Enabled = True
@@ -415,7 +416,6 @@ Partial Public Class MD2xp
 
         End If
 
-        MD2MOVETYPE = TempMoveType
         ' All six targets are made positive again, not only the one that moved. The sign was only
         ' for this relative move, so SetDistances never shows a negative distance.
         MD2TARGET(1) = Math.Abs(MD2TARGET(1))   'temp control for blank form

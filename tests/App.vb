@@ -5,12 +5,10 @@ Imports System.Reflection
 ''' Main runs and the dialogs talk to, shown once for all tests.
 ''' </summary>
 Friend Module App
-    Private Started As Boolean
-
+    ''' <summary>The main window, started again after a test has closed it.</summary>
     Function Main() As Global.MD2xp.MD2xp
         Dim Form = Global.MD2xp.My.MyProject.Forms.MD2xp
-        If Not Started Then
-            Started = True
+        If Not Form.Visible Then
             Environment.CurrentDirectory = Application.StartupPath
             Form.Show()
             Application.DoEvents()
@@ -47,7 +45,7 @@ End Module
 
 ''' <summary>
 ''' Answers every message box the program shows while it is in use, and keeps each box's caption and
-''' text.
+''' text; file dialogs are cancelled and their titles kept.
 ''' </summary>
 Friend Class MessageBoxes
     Implements IDisposable
@@ -67,6 +65,9 @@ Friend Class MessageBoxes
                 Dim Text = Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box)
                 Seen.Add(Box.Text & ": " & Text)
                 Box.DialogResult = Answer
+            ElseIf Box.GetType().Assembly Is GetType(Form).Assembly AndAlso Box.Modal AndAlso Box.Visible Then
+                Seen.Add(Box.Text)
+                Box.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub

@@ -70,7 +70,9 @@ Public Class ParallelPortTests
         Form.CheckBoxOut11.Checked = True
         Assert.Equal(8, Inp(&H37A) And 8)
         Assert.True(Form.CheckBoxOutput11.Checked)
-        Form.CheckBoxOut12.Checked = True
+        Form.CheckBoxOutput12.Checked = True
+        App.Raise(Form.TimerIOScan, "OnTick")
+        Assert.True(Form.CheckBoxOut12.Checked)
         Assert.Equal(2, Inp(&H37A) And 2)
         Form.CheckBoxOut11.Checked = False
         Assert.Equal(0, Inp(&H37A) And 8)
