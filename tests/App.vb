@@ -17,6 +17,30 @@ Friend Module App
     End Function
 
     ''' <summary>
+    ''' Types MD2SETUP's defaults into the Parameters tab for motors 1 and 2, then leaves the tab,
+    ''' which stores them.
+    ''' </summary>
+    Sub DefaultParameters()
+        Dim Form = Main()
+        Form.CheckBoxTeachMode.Checked = False
+        For Each Box In New TextBox() {Form.TextBoxPositionPM1, Form.TextBoxPositionPM2, Form.TextBoxLimitRM1, Form.TextBoxLimitRM2,
+                                       Form.TextBoxBacklashM1, Form.TextBoxBacklashM2, Form.TextBoxHomeOffsetM1, Form.TextBoxHomeOffsetM2}
+            Box.Text = "0"
+        Next
+        Form.TextBoxUnitValueM1.Text = "1" : Form.TextBoxUnitValueM2.Text = "1"
+        Form.TextBoxLimitFM1.Text = "1000000" : Form.TextBoxLimitFM2.Text = "1000000"
+        Form.TextBoxMinSpeedM1.Text = "200" : Form.TextBoxMinSpeedM2.Text = "200"
+        Form.TextBoxMaxSpeedM1.Text = "800" : Form.TextBoxMaxSpeedM2.Text = "800"
+        Form.TextBoxSlopeM1.Text = "200" : Form.TextBoxSlopeM2.Text = "200"
+        Form.CheckBoxHomeDirM1.Checked = True : Form.CheckBoxHomeDirM2.Checked = True
+        Form.RadioButtonHalf.Checked = True
+        Form.RadioButtonRelative.Checked = True
+        Form.CheckBoxHold.Checked = False
+        Form.Tabs.SelectedTab = Form.TabParameters
+        Form.Tabs.SelectedTab = Form.TabControl
+    End Sub
+
+    ''' <summary>
     ''' Sets pair 1-2 to the parallel port at &amp;H378 in the port settings dialog, leaves the
     ''' dialog (which stores the choice), and enables the pair on the Control tab.
     ''' </summary>

@@ -8,7 +8,6 @@ Public Class C4Tests
 
     Sub New()
         Form = App.Main()
-        Form.CheckBoxTeachMode.Checked = False
         Form.CheckBoxEnabled12.Checked = False
         Dim Ports = Global.MD2xp.My.MyProject.Forms.FormPorts
         Ports.Show()
@@ -19,6 +18,7 @@ Public Class C4Tests
         App.Raise(Ports, "OnDeactivate")
         Ports.Hide()
         Form.CheckBoxEnabled12.Checked = True
+        App.DefaultParameters()
     End Sub
 
     Private Shared LinesRead As Integer
@@ -58,8 +58,6 @@ Public Class C4Tests
 
     <Fact>
     Public Sub PairMovesHomeOutputsStandbyAndInputs()
-        Form.TextBoxPositionPM1.Text = "0"
-        Form.TextBoxPositionPM2.Text = "0"
         Dim Line = Global.MD2xp.My.MyProject.Forms.FormLine
         Line.RadioButtonLineM12.Checked = True
         Line.RadioButtonLineRelative.Checked = True

@@ -5,7 +5,7 @@ Public Class MoreJobsTests
     Sub New()
         Form = App.Main()
         App.UseParallelPair12()
-        Form.CheckBoxTeachMode.Checked = False
+        App.DefaultParameters()
     End Sub
 
     Private Sub Press(ByVal Key As Keys)
@@ -109,7 +109,6 @@ Public Class MoreJobsTests
 
     <Fact>
     Public Sub CtrlCancelsAJogAndAHomeAndEndsSleep0()
-        Form.TextBoxLimitRM1.Text = "0"
         Form.TextBoxDistanceM1.Text = "100000"
         Dim Keyboard = HoldCtrl(300, 300)
         App.Click(Form.ButtonForwardM1)
@@ -135,7 +134,6 @@ Public Class MoreJobsTests
 
     <Fact>
     Public Sub TypedParametersReachTheMovesAndTeachMode()
-        Form.TextBoxPositionPM1.Text = "0"
         Form.ParametersUnsaved = False
         Form.TextBoxUnitValueM1.Text = "10"
         Assert.True(Form.ParametersUnsaved)
@@ -175,17 +173,6 @@ Public Class MoreJobsTests
         App.Click(Form.CheckBoxHold)
         Form.RadioButtonRelative.Checked = True
         Assert.Equal("MD2MAXSPEED(2)=9" & vbCrLf & "MD2SLOPE(2)=3" & vbCrLf & "MD2HOMEOFFSET(2)=2" & vbCrLf & "MD2HOLD=0" & vbCrLf & "MD2MOVETYPE=""R""" & vbCrLf, Form.TextBoxSequence.Text)
-        Form.CheckBoxTeachMode.Checked = False
-
-        For Each Box In New TextBox() {Form.TextBoxUnitValueM1, Form.TextBoxSlopeM1}
-            Box.Text = "1"
-        Next
-        Form.TextBoxLimitFM1.Text = "1000000" : Form.TextBoxLimitFM2.Text = "1000000"
-        Form.TextBoxMinSpeedM1.Text = "200" : Form.TextBoxMaxSpeedM1.Text = "800" : Form.TextBoxMaxSpeedM2.Text = "800"
-        Form.TextBoxSlopeM1.Text = "200" : Form.TextBoxSlopeM2.Text = "200"
-        Form.TextBoxBacklashM1.Text = "0" : Form.TextBoxHomeOffsetM1.Text = "0" : Form.TextBoxHomeOffsetM2.Text = "0"
-        Form.CheckBoxHomeDirM1.Checked = True
-        Form.RadioButtonHalf.Checked = True
     End Sub
 
     <Fact>
@@ -252,26 +239,26 @@ Public Class MoreJobsTests
     Public Sub UtilitiesShowTestAndTweakTheTableAndShowInfo()
         Dim SavedDelay = CType(MD2DELAY.Clone(), Long()), SavedVelocity = CType(MD2VELOCITY.Clone(), Double())
         Try
-            Dim Velocity() As Double = {48000, 24000, 13000, 1000, 100}
+            Dim Velocity() As Double = {48000, 24000, 13000, 5, 2}
             For I = 0 To 62
                 MD2VELOCITY(I) = If(I < 5, Velocity(I), 0.05 / 2 ^ (I - 5))
-                MD2DELAY(I) = CLng(2 ^ Math.Min(I, 40))
+                MD2DELAY(I) = If(I < 3, 2 ^ I, 20000000L * 2 ^ Math.Min(I - 3, 20))
             Next
             App.Click(Form.ButtonShowCal)
             Dim Table = Form.TextBoxUtilities.Text.Split(New String() {vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
             Assert.Equal(64, Table.Length)
-            Assert.Equal("   3                        8                     1000", Table(4))
+            Assert.Equal("   3                 20000000                        5", Table(4))
 
             App.Click(Form.ButtonTestMove)
-            Assert.Contains("Desired Speed: 1000" & vbCrLf, Form.TextBoxUtilities.Text)
-            Assert.Contains("Steps: 200" & vbCrLf, Form.TextBoxUtilities.Text)
+            Assert.Contains("Desired Speed: 5" & vbCrLf, Form.TextBoxUtilities.Text)
+            Assert.Contains("Steps: 4" & vbCrLf, Form.TextBoxUtilities.Text)
             Assert.DoesNotContain("Desired Speed: 13000", Form.TextBoxUtilities.Text)
             Assert.Equal(2, Regex.Matches(Form.TextBoxUtilities.Text, "Status: O").Count)
 
             App.Click(Form.ButtonTweak)
             Assert.Equal("Tweaking done.O", Form.TextBoxUtilities.Text)
-            Assert.NotEqual(1000.0, MD2VELOCITY(3))
-            Assert.NotEqual(100.0, MD2VELOCITY(4))
+            Assert.NotEqual(5.0, MD2VELOCITY(3))
+            Assert.NotEqual(2.0, MD2VELOCITY(4))
             Assert.Equal(13000.0, MD2VELOCITY(2))
 
             App.Click(Form.ButtonInfo)

@@ -8,11 +8,7 @@ Public Class ParallelPortTests
     Sub New()
         Form = App.Main()
         App.UseParallelPair12()
-        Form.CheckBoxTeachMode.Checked = False
-        Form.CheckBoxHold.Checked = False
-        For Each Box In New TextBox() {Form.TextBoxLimitRM1, Form.TextBoxLimitRM2, Form.TextBoxBacklashM1, Form.TextBoxBacklashM2}
-            Box.Text = "0"
-        Next
+        App.DefaultParameters()
     End Sub
 
     ''' <summary>The half-step phase (0-7) motor 1's nibble of the data port shows.</summary>
@@ -40,7 +36,6 @@ Public Class ParallelPortTests
 
     <Fact>
     Public Sub JogForwardAndBackByButtonsAndKeys()
-        Form.TextBoxPositionPM1.Text = "0"
         Form.TextBoxDistanceM1.Text = "25"
         App.Click(Form.ButtonForwardM1)
         Assert.Equal("25", Form.TextBoxPositionM1.Text)
@@ -174,7 +169,6 @@ Public Class ParallelPortTests
         Assert.Equal("0.5", Form.TextBoxBacklashM3.Text)
         Assert.True(Form.RadioButtonDouble.Checked)
         Assert.Equal(&H378, MD2PORT12)
-        Form.RadioButtonHalf.Checked = True
         App.Raise(Form.LabelParameterFile, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal(MD2PARFILE, Clipboard.GetText())
     End Sub
