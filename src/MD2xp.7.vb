@@ -260,6 +260,10 @@ Partial Public Class MD2xp
 #End Region
 
 #Region "Calibrate Ports"
+    Private Sub ButtonFP_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonFP.Click
+        FindPorts()
+    End Sub
+
     Public Sub FindPorts()
         'finds LPT addresses (1, 2, 3)
         Dim ErrMesg As String 'error routine message display

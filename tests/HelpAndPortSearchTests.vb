@@ -36,6 +36,8 @@ Public Class HelpAndPortSearchTests
                 Assert.Contains("found:" & vbCrLf & vbCrLf & "             278" & vbCrLf & "             378" & vbCrLf & vbCrLf, Boxes.Seen(0))
             End Using
             Assert.Equal(New Integer() {&H278, &H378, 0}, Form.PortAddress.Take(3).ToArray())
+            Form.TextBoxUtilities.Text = ""
+            App.Click(Form.ButtonFP)
             Assert.Contains("Name: parport1" & vbCrLf & "Addr: 888  (378)" & vbCrLf & "ID: LPT\\PARPORT1", Form.TextBoxUtilities.Text)
 
             IO.File.WriteAllText(Listing, "03f8-03ff : serial" & vbLf)
