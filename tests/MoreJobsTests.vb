@@ -115,10 +115,12 @@ Public Class MoreJobsTests
         Keyboard.Wait()
         Assert.Equal("K", MD2STATUS)
         Assert.Equal("Motion Cancelled by Keypress.  Position may be Inaccurate.", Form.LabelStatus.Text)
+        Form.TextBoxHomeOffsetM1.Text = "100000"
         Keyboard = HoldCtrl(300, 300)
         App.Click(Form.ButtonHomeM1)
         Keyboard.Wait()
         Assert.Equal("K", MD2STATUS)
+        Form.TextBoxHomeOffsetM1.Text = "0"
 
         Form.TextBoxSequence.Text = "SLEEP0" & vbCrLf & "MD2MOTORNAME(6)=WOKE" & vbCrLf
         MD2MOTORNAME(6) = ""
