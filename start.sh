@@ -9,10 +9,7 @@ cd "$(dirname "$0")"
 root=$PWD
 out=$root/src/bin/Debug/net48
 dotnet build src/MD2xp.vbproj -nologo -v q
-dotnet build stubs/C4/C4.vbproj -nologo -v q
-gcc -shared -fPIC -O2 -o $out/libinpout32.so stubs/inpout32.c
-gcc -shared -fPIC -O2 -o $out/libuser32.so stubs/user32.c -lX11
-gcc -shared -fPIC -O2 -o $out/libptyioctl.so stubs/ptyioctl.c -ldl
+stubs/build.sh $out
 export C4_LOG=${C4_LOG:-$out/c4.log} C4_INPUTS=${C4_INPUTS:-$out/c4.inputs}
 socat PTY,link=${C4_PORT:-/dev/ttyUSB0},raw,echo=0,ignoreeof EXEC:"mono $root/stubs/C4/bin/Debug/net48/C4.exe" &
 trap "kill $!" EXIT

@@ -7,10 +7,7 @@ cd "$(dirname "$0")"
 root=$PWD
 out=tests/bin/Debug/net48
 dotnet build tests/MD2xp.Tests.vbproj -nologo -v q
-dotnet build stubs/C4/C4.vbproj -nologo -v q
-gcc -shared -fPIC -O2 -o $out/libinpout32.so stubs/inpout32.c
-gcc -shared -fPIC -O2 -o $out/libuser32.so stubs/user32.c -lX11
-gcc -shared -fPIC -O2 -o $out/libptyioctl.so stubs/ptyioctl.c -ldl
+stubs/build.sh $root/$out
 export C4_PORT=/dev/ttyUSB9 C4_LOG=$root/$out/c4.log C4_INPUTS=$root/$out/c4.inputs
 rm -f $C4_LOG $C4_INPUTS
 socat PTY,link=$C4_PORT,raw,echo=0,ignoreeof EXEC:"mono $root/stubs/C4/bin/Debug/net48/C4.exe" &

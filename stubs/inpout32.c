@@ -8,8 +8,6 @@
  * 0; both motors start START_STEPS steps away from it. Steps count only while the board is
  * enabled (bit 0 of the control register at base + 2, as MD2ON sets and MD2OFF clears it).
  */
-#include <string.h>
-
 #define PORTS 65536
 #define START_STEPS 300
 

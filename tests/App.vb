@@ -42,7 +42,8 @@ Friend Module App
 
     ''' <summary>
     ''' Sets pair 1-2 to the parallel port at &amp;H378 in the port settings dialog, leaves the
-    ''' dialog (which stores the choice), and enables the pair on the Control tab.
+    ''' dialog (which stores the choice), enables the pair on the Control tab, and types the
+    ''' default parameters.
     ''' </summary>
     Sub UseParallelPair12()
         Dim Form = Main()
@@ -54,6 +55,7 @@ Friend Module App
         Ports.Hide()
         Form.CheckBoxEnabled12.Checked = False
         Form.CheckBoxEnabled12.Checked = True
+        DefaultParameters()
     End Sub
 
     ''' <summary>Raises an event through its protected On... method, as Windows Forms does.</summary>

@@ -5,7 +5,6 @@ Public Class MoreJobsTests
     Sub New()
         Form = App.Main()
         App.UseParallelPair12()
-        App.DefaultParameters()
     End Sub
 
     Private Sub Press(ByVal Key As Keys)

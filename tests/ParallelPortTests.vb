@@ -8,7 +8,6 @@ Public Class ParallelPortTests
     Sub New()
         Form = App.Main()
         App.UseParallelPair12()
-        App.DefaultParameters()
     End Sub
 
     ''' <summary>The half-step phase (0-7) motor 1's nibble of the data port shows.</summary>
