@@ -466,4 +466,8 @@ Public Class FormC4
         End Try
     End Function
     '------------------------------------------------------------------------------------------------------------------------------------------
+
+    Private Sub ButtonC4Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonC4Help.Click
+        FormHelp.DoHelp("Ports")
+    End Sub
 End Class

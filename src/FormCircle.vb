@@ -55,7 +55,6 @@ Public Class FormCircle
 
         'Execute the move
         MD2CIRCLE()
-        MD2xp.ShowStatus(MD2STATUS)
         Me.Cursor = Cursors.Default                   'Back to normal
         ' Only a move that returned status "O" while teach mode is on is recorded. The values
         ' written are the parsed numbers, so text that did not parse is recorded as 0.
@@ -74,6 +73,7 @@ Public Class FormCircle
         End If
         'Adjust the forms for the new parameters
         MD2xp.SetForms()                               'Set the forms based on the available parameters
+        MD2xp.ShowStatus(MD2STATUS)
     End Sub
 
     'Help

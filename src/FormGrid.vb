@@ -44,8 +44,6 @@ Public Class FormGrid
 
         Call MD2GRID()
 
-        MD2xp.ShowStatus(MD2STATUS)
-
         Me.Cursor = Cursors.Default
 
         ' Record only when teach mode is on and the move reported status "O". A failed move adds
@@ -67,6 +65,7 @@ Public Class FormGrid
         End If
 
         MD2xp.SetForms()
+        MD2xp.ShowStatus(MD2STATUS)
 
     End Sub
 

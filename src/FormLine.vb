@@ -103,9 +103,6 @@ Public Class FormLine
         Call MD2MOVE()
         CommandString = CommandString & " : MD2MOVE"
 
-        ' MD2STATUS is read after MD2MOVE has run.
-        MD2xp.ShowStatus(MD2STATUS)
-
         Me.Cursor = Cursors.Default
 
         ' Record to sequence
@@ -116,8 +113,9 @@ Public Class FormLine
             End With
         End If
 
-        ' Update
+        ' Update, then show MD2STATUS as MD2MOVE left it
         MD2xp.SetForms()
+        MD2xp.ShowStatus(MD2STATUS)
 
     End Sub
 

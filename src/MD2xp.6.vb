@@ -616,7 +616,7 @@ Partial Public Class MD2xp
         ' not reported to the next reader.
         GetAsyncKeyState(17) 'this line checks for whether contol is pressed
         MD2SEQRUN()
-
+        SetForms()
         ShowStatus(MD2STATUS)
         ' Any status other than "O" means the run stopped early. The message shows the status
         ' text, the position and the command in progress.
@@ -639,7 +639,7 @@ Partial Public Class MD2xp
         ' text.
         MD2POINTER = 1
         MD2SEQRUN()
-
+        SetForms()
         ShowStatus(MD2STATUS)
         If Not MD2STATUS = "O" Then
             MessageBox.Show("Sequence Aborted" & vbNewLine & Me.LabelStatus.Text & vbNewLine & "Location: " & CStr(MD2POINTER) & vbNewLine & "Command: " & MD2COMMAND, "Sequence Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

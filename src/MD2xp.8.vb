@@ -265,8 +265,9 @@ Partial Public Class MD2xp
 
         MD2SEQRUN()
 
-        ' Show the status
+        ' Show the new positions and the status
 
+        SetForms()
         ShowStatus(MD2STATUS)
 
         ' Test the new Status and put up a message if Aborted

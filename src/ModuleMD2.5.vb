@@ -232,7 +232,7 @@ SEQSAVEERR:
 		Dim FileID As Integer
 		FileID = FreeFile()
 		' A missing file is not an error. It leaves the table zeroed and the status "C".
-		If System.IO.File.Exists(MD2CALFILE) Then
+		If Dir(MD2CALFILE) <> "" Then
 			FileOpen(FileID, MD2CALFILE, OpenMode.Input)
 
 			' Indices 0 to 62 hold 63 delay and velocity pairs, one pair per line.
@@ -251,6 +251,7 @@ SEQSAVEERR:
 			MD2STATUS = "C"
 		End If
 
+		FileClose(FileID)
 		' This clears indices 0 to 63, so both arrays need at least 64 entries.
 		If MD2STATUS <> "O" Then
 			For LOOP1 = 0 To 63
@@ -260,7 +261,6 @@ SEQSAVEERR:
 
 			MD2CALIBRATED = False
 		Else
-			FileClose(FileID)
 			' MD2CALIBRATED is True only when all 63 pairs were read and every value is positive.
 			MD2CALIBRATED = True
 		End If

@@ -9,7 +9,8 @@ Public Class HelpAndPortSearchTests
             {Form.ButtonControlHelp, "control"}, {Form.ButtonHotKeyHelp, "hotkeys"}, {Form.ButtonQuickStart, "quickstart"},
             {Form.ButtonParametersHelp, "parameters"}, {Form.ButtonSequenceHelp, "sequences"}, {Form.ButtonIOHelp, "io"},
             {Forms.FormPorts.ButtonPortHelp, "Ports"}, {Forms.FormLine.ButtonLineHelp, "linemoves"},
-            {Forms.FormCircle.ButtonCircleHelp, "circlemoves"}, {Forms.FormGrid.ButtonGridHelp, "gridmove"}}
+            {Forms.FormCircle.ButtonCircleHelp, "circlemoves"}, {Forms.FormGrid.ButtonGridHelp, "gridmove"},
+            {Forms.FormC4.ButtonC4Help, "Ports"}}
         Dim Page = IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "MD2xp.html"))
         For Each Button In Buttons
             Forms.FormHelp.Hide()

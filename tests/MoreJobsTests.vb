@@ -119,7 +119,9 @@ Public Class MoreJobsTests
         App.Click(Form.ButtonHomeM1)
         Keyboard.Wait()
         Assert.Equal("K", MD2STATUS)
+        Form.Tabs.SelectedTab = Form.TabParameters
         Form.TextBoxHomeOffsetM1.Text = "0"
+        Form.Tabs.SelectedTab = Form.TabControl
 
         Form.TextBoxSequence.Text = "SLEEP0" & vbCrLf & "MD2MOTORNAME(6)=WOKE" & vbCrLf
         MD2MOTORNAME(6) = ""

@@ -89,6 +89,11 @@ Public Class ParallelPortTests
         Assert.Equal("O", MD2STATUS)
         Assert.Equal("30", Form.TextBoxPositionM1.Text)
         Assert.Equal("20", Form.TextBoxPositionM2.Text)
+        Line.TextBoxLineM1.Text = "-5"
+        App.Click(Line.ButtonLineMove)
+        Assert.Equal("L", MD2STATUS)
+        Assert.StartsWith("Soft Limit Exceeded", Form.LabelStatus.Text)
+        Line.TextBoxLineM1.Text = "30"
 
         Dim Circle = Global.MD2xp.My.MyProject.Forms.FormCircle
         Circle.Show()
@@ -137,8 +142,11 @@ Public Class ParallelPortTests
 
     <Fact>
     Public Sub CalibrateWritesTheTable()
-        IO.File.Delete("MD2xp.cal")
-        MD2CALIBRATED = False
+        IO.File.WriteAllText("MD2xp.cal", String.Concat(Enumerable.Repeat("5,1" & vbCrLf, 10)) & "5,0" & vbCrLf)
+        MD2CALFILE = "MD2xp.cal"
+        MD2SETUP()
+        Assert.False(MD2CALIBRATED)
+        App.UseParallelPair12()
         App.Click(Form.ButtonControlCalibrate)
         Assert.True(MD2CALIBRATED)
         Assert.Equal(0, MD2ENABLED12)
@@ -149,6 +157,15 @@ Public Class ParallelPortTests
             Assert.Equal(2 * CDbl(Before(0)), CDbl(Now(0)))
             Assert.Equal(CDbl(Before(1)) / 2, CDbl(Now(1)), 3)
         Next
+        MD2CALIBRATED = False
+        Form.TextBoxSequence.Text = "MD2CALFILE=MD2xp.cal : MD2SETUP"
+        Using Boxes As New MessageBoxes()
+            App.Click(Form.ButtonRunSequence)
+            Assert.Empty(Boxes.Seen)
+        End Using
+        Assert.Equal("O", MD2STATUS)
+        Assert.True(MD2CALIBRATED)
+        MD2CALFILE = "MD2xp.cal"
     End Sub
 
     <Fact>
@@ -208,10 +225,13 @@ Public Class ParallelPortTests
             Assert.True(Boxes.Seen.Count = 0, String.Join("|", Boxes.Seen))
         End Using
         Assert.Equal("O", MD2STATUS)
-        Assert.Equal(30.0F, MD2POSITION(1))
+        Assert.Equal("30", Form.TextBoxPositionM1.Text)
         Assert.Equal(10.0F, MD2TARGET(1))
         Assert.Equal("DONE", MD2MOTORNAME(1))
         Assert.Equal(4L, MD2UNITS(2))
+        Form.Tabs.SelectedTab = Form.TabParameters
+        Form.Tabs.SelectedTab = Form.TabControl
+        Assert.Equal(30.0F, MD2POSITION(1))
     End Sub
 
     <Fact>
