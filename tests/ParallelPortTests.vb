@@ -93,7 +93,6 @@ Public Class ParallelPortTests
         App.Click(Line.ButtonLineMove)
         Assert.Equal("L", MD2STATUS)
         Assert.StartsWith("Soft Limit Exceeded", Form.LabelStatus.Text)
-        Line.TextBoxLineM1.Text = "30"
 
         Dim Circle = Global.MD2xp.My.MyProject.Forms.FormCircle
         Circle.Show()
