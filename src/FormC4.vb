@@ -12,7 +12,7 @@ Public Class FormC4
         For k = 0 To My.Computer.Ports.SerialPortNames.Count - 1
             ComboBoxC4Port.Items.Add(My.Computer.Ports.SerialPortNames(k))
         Next
-        ComboBoxC4Port.SelectedIndex = 0
+        If ComboBoxC4Port.Items.Count > 0 Then ComboBoxC4Port.SelectedIndex = 0
         ' populate id combobox at 1
         For i = 1 To 9
             ComboBoxC4ID.Items.Add(i)
@@ -75,7 +75,7 @@ Public Class FormC4
         Dim buffer As String
         buffer = "Are you sure you wish to set C4's ID to " & ComboBoxC4ID.SelectedItem & " ?"
         buffer &= vbCrLf & vbCrLf
-        buffer &= "Make sure only one C4 Controller is connected to " & MD2xp.C4Port.PortName
+        buffer &= "Make sure only one C4 Controller is connected to " & ComboBoxC4Port.SelectedItem
         If MessageBox.Show(buffer, "Confirm ID Set", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.OK Then
             ' user clicked ok
             If FormPorts.OpenComPort(ComboBoxC4Port.SelectedItem, True) Then

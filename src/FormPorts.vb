@@ -481,51 +481,49 @@ Public Class FormPorts
             ' The reply gets 100 ms to arrive before BytesToRead is checked. A slower reply is
             ' treated as no reply.
             Threading.Thread.Sleep(100)
+            ' No character returned is a Rev 5 board or a wrong ID (commands sent to a wrong ID don't
+            ' get responses); a Revision 4 or less board returns one. Either way the "fp" probe below
+            ' decides.
+            MD2xp.C4Port.DiscardInBuffer()
+            MD2xp.C4Port.Write("!" & ID & "fp" & vbCr)
+            Threading.Thread.Sleep(100)
             If MD2xp.C4Port.BytesToRead = 0 Then
-                ' No character returned, Good, commands sent to wrong ID don't get responses
+                ' No response, Good sign
             Else
-                ' Some character returned, is this a Revision 4 or less board?
-                MD2xp.C4Port.DiscardInBuffer()
-                MD2xp.C4Port.Write("!" & ID & "fp" & vbCr)
-                Threading.Thread.Sleep(100)
-                If MD2xp.C4Port.BytesToRead = 0 Then
-                    ' No response, Good sign
+                ' Response of some kind, see if it is a "C"
+                TestResult = Chr(MD2xp.C4Port.ReadChar)
+                If TestResult <> "C" Then
+                    ' Not a "C"
                 Else
-                    ' Response of some kind, see if it is a "C"
-                    TestResult = Chr(MD2xp.C4Port.ReadChar)
-                    If TestResult <> "C" Then
-                        ' Not a "C"
+                    If MD2xp.C4Port.BytesToRead = 0 Then
+                        ' No response after "C"
                     Else
-                        If MD2xp.C4Port.BytesToRead = 0 Then
-                            ' No response after "C"
+                        ' There is another letter...
+                        TestResult = Chr(MD2xp.C4Port.ReadChar)
+                        If TestResult <> "4" Then
+                            ' Not a "4"
                         Else
-                            ' There is another letter...
-                            TestResult = Chr(MD2xp.C4Port.ReadChar)
-                            If TestResult <> "4" Then
-                                ' Not a "4"
-                            Else
-                                ' Second letter is a C...4, too high a probability it is a C4 board
-                                MD2xp.C4Port.DiscardInBuffer()
-                                Message = "C4 Connection Working" & vbCrLf & vbCrLf
+                            ' Second letter is a C...4, too high a probability it is a C4 board
+                            MD2xp.C4Port.DiscardInBuffer()
+                            Message = "C4 Connection Working" & vbCrLf & vbCrLf
 
-                                ' Get Product name from ID
-                                MD2xp.C4Port.Write("!" & ID & "fp" & vbCr)
-                                ' ReadTo waits for the carriage return and drops it from the
-                                ' returned text, so each line of the message ends cleanly.
-                                Message += "Product: " & MD2xp.C4Port.ReadTo(vbCr) & vbCrLf
+                            ' Get Product name from ID
+                            MD2xp.C4Port.Write("!" & ID & "fp" & vbCr)
+                            ' ReadTo waits for the carriage return and drops it from the
+                            ' returned text, so each line of the message ends cleanly.
+                            Message += "Product: " & MD2xp.C4Port.ReadTo(vbCr) & vbCrLf
 
-                                ' Get Product Description from ID
-                                MD2xp.C4Port.Write("!" & ID & "fd" & vbCr)
-                                Message += "Description: " & MD2xp.C4Port.ReadTo(vbCr) & vbCrLf
+                            ' Get Product Description from ID
+                            MD2xp.C4Port.Write("!" & ID & "fd" & vbCr)
+                            Message += "Description: " & MD2xp.C4Port.ReadTo(vbCr) & vbCrLf
 
-                                ' Get Firmware Version from ID
-                                MD2xp.C4Port.Write("!" & ID & "fv" & vbCr)
-                                Message += "Firmware: V" & MD2xp.C4Port.ReadTo(vbCr) & vbCrLf
+                            ' Get Firmware Version from ID
+                            MD2xp.C4Port.Write("!" & ID & "fv" & vbCr)
+                            Message += "Firmware: V" & MD2xp.C4Port.ReadTo(vbCr) & vbCrLf
 
-                                MessageBox.Show(Message, "C4 Connection Test", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            MessageBox.Show(Message, "C4 Connection Test", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                                Exit Sub
-                            End If
+                            Exit Sub
                         End If
                     End If
                 End If

@@ -56,8 +56,9 @@ Partial Public Class MD2xp
 		If CheckBoxHomeDirM5.Checked Then MD2HOMEDIR(5) = 0 Else MD2HOMEDIR(5) = -1
 		If CheckBoxHomeDirM6.Checked Then MD2HOMEDIR(6) = 0 Else MD2HOMEDIR(6) = -1
 		' The globals above are already stored before anything is sent. A failed Write or ReadTo
-		' jumps to the empty Catch, which skips every later command in this block, including other
-		' port pairs, without any message.
+		' jumps to the empty Catch, which skips the later commands for that port pair, without any
+		' message. Each pair has its own Try, so the other pairs still get theirs. The numbers are
+		' written with a decimal point whatever the current culture.
 		Try
             ' An empty port name means that pair has no controller, so nothing is sent for it.
             If MD2C4PORT12 <> "" Then
@@ -67,7 +68,7 @@ Partial Public Class MD2xp
                 If CheckBoxHomeDirM1.Checked Then C1 = C1 & "r" Else C1 = C1 & "f"
                 ' Example: connector "a", box checked and offset "250" give "!" & ID & "wh1,r,250"
                 ' followed by a carriage return.
-                C1 = C1 & "," & Val(TextBoxHomeOffsetM1.Text) & vbCr
+                C1 = C1 & "," & Val(TextBoxHomeOffsetM1.Text).ToString(Globalization.CultureInfo.InvariantCulture) & vbCr
                 MD2C4COM12.Write(C1)
                 ' Waits for the controller's reply up to "a" before the next command, so commands
                 ' to one port never overlap. This blocks until the reply arrives or the port's
@@ -76,35 +77,41 @@ Partial Public Class MD2xp
                 C1 = "!" & MD2C4ID12 & "wh"
                 If MD2C4CONNECTOR12 = "a" Then C1 = C1 & "2," Else C1 = C1 & "4,"
                 If CheckBoxHomeDirM2.Checked Then C1 = C1 & "r" Else C1 = C1 & "f"
-                C1 = C1 & "," & Val(TextBoxHomeOffsetM2.Text) & vbCr
+                C1 = C1 & "," & Val(TextBoxHomeOffsetM2.Text).ToString(Globalization.CultureInfo.InvariantCulture) & vbCr
                 MD2C4COM12.Write(C1)
                 MD2C4COM12.ReadTo("a")
             End If
+		Catch
+		End Try
+		Try
             If MD2C4PORT34 <> "" Then
                 C1 = "!" & MD2C4ID34 & "wh"
                 If MD2C4CONNECTOR34 = "a" Then C1 = C1 & "1," Else C1 = C1 & "3,"
                 If CheckBoxHomeDirM3.Checked Then C1 = C1 & "r" Else C1 = C1 & "f"
-                C1 = C1 & "," & Val(TextBoxHomeOffsetM3.Text) & vbCr
+                C1 = C1 & "," & Val(TextBoxHomeOffsetM3.Text).ToString(Globalization.CultureInfo.InvariantCulture) & vbCr
                 MD2C4COM34.Write(C1)
                 MD2C4COM34.ReadTo("a")
                 C1 = "!" & MD2C4ID34 & "wh"
                 If MD2C4CONNECTOR34 = "a" Then C1 = C1 & "2," Else C1 = C1 & "4,"
                 If CheckBoxHomeDirM4.Checked Then C1 = C1 & "r" Else C1 = C1 & "f"
-                C1 = C1 & "," & Val(TextBoxHomeOffsetM4.Text) & vbCr
+                C1 = C1 & "," & Val(TextBoxHomeOffsetM4.Text).ToString(Globalization.CultureInfo.InvariantCulture) & vbCr
                 MD2C4COM34.Write(C1)
                 MD2C4COM34.ReadTo("a")
             End If
+		Catch
+		End Try
+		Try
             If MD2C4PORT56 <> "" Then
                 C1 = "!" & MD2C4ID56 & "wh"
                 If MD2C4CONNECTOR56 = "a" Then C1 = C1 & "1," Else C1 = C1 & "3,"
                 If CheckBoxHomeDirM5.Checked Then C1 = C1 & "r" Else C1 = C1 & "f"
-                C1 = C1 & "," & Val(TextBoxHomeOffsetM5.Text) & vbCr
+                C1 = C1 & "," & Val(TextBoxHomeOffsetM5.Text).ToString(Globalization.CultureInfo.InvariantCulture) & vbCr
                 MD2C4COM56.Write(C1)
                 MD2C4COM56.ReadTo("a")
                 C1 = "!" & MD2C4ID56 & "wh"
                 If MD2C4CONNECTOR56 = "a" Then C1 = C1 & "2," Else C1 = C1 & "4,"
                 If CheckBoxHomeDirM6.Checked Then C1 = C1 & "r" Else C1 = C1 & "f"
-                C1 = C1 & "," & Val(TextBoxHomeOffsetM6.Text) & vbCr
+                C1 = C1 & "," & Val(TextBoxHomeOffsetM6.Text).ToString(Globalization.CultureInfo.InvariantCulture) & vbCr
                 MD2C4COM56.Write(C1)
                 MD2C4COM56.ReadTo("a")
             End If
@@ -149,53 +156,59 @@ Partial Public Class MD2xp
                 ' The fields go in the order min speed, max speed, slope. Example: connector not
                 ' "a", with 100, 800 and 20, gives "!" & ID & "wv3,100,800,20" followed by a
                 ' carriage return.
-                C1 = C1 & "," & Val(TextBoxMinSpeedM1.Text)
-                C1 = C1 & "," & Val(TextBoxMaxSpeedM1.Text)
-                C1 = C1 & "," & Val(TextBoxSlopeM1.Text)
+                C1 = C1 & "," & Val(TextBoxMinSpeedM1.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxMaxSpeedM1.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxSlopeM1.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                 C1 = C1 & vbCr
                 MD2C4COM12.Write(C1)
                 MD2C4COM12.ReadTo("a")
                 C1 = "!" & MD2C4ID12 & "wv"
                 If MD2C4CONNECTOR12 = "a" Then C1 = C1 & "2" Else C1 = C1 & "4"
-                C1 = C1 & "," & Val(TextBoxMinSpeedM2.Text)
-                C1 = C1 & "," & Val(TextBoxMaxSpeedM2.Text)
-                C1 = C1 & "," & Val(TextBoxSlopeM2.Text)
+                C1 = C1 & "," & Val(TextBoxMinSpeedM2.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxMaxSpeedM2.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxSlopeM2.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                 C1 = C1 & vbCr
                 MD2C4COM12.Write(C1)
                 MD2C4COM12.ReadTo("a")
             End If
+		Catch
+		End Try
+		Try
             If MD2C4PORT34 <> "" Then
                 C1 = "!" & MD2C4ID34 & "wv"
                 If MD2C4CONNECTOR34 = "a" Then C1 = C1 & "1" Else C1 = C1 & "3"
-                C1 = C1 & "," & Val(TextBoxMinSpeedM3.Text)
-                C1 = C1 & "," & Val(TextBoxMaxSpeedM3.Text)
-                C1 = C1 & "," & Val(TextBoxSlopeM3.Text)
+                C1 = C1 & "," & Val(TextBoxMinSpeedM3.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxMaxSpeedM3.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxSlopeM3.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                 C1 = C1 & vbCr
                 MD2C4COM34.Write(C1)
                 MD2C4COM34.ReadTo("a")
                 C1 = "!" & MD2C4ID34 & "wv"
                 If MD2C4CONNECTOR34 = "a" Then C1 = C1 & "2" Else C1 = C1 & "4"
-                C1 = C1 & "," & Val(TextBoxMinSpeedM4.Text)
-                C1 = C1 & "," & Val(TextBoxMaxSpeedM4.Text)
-                C1 = C1 & "," & Val(TextBoxSlopeM4.Text)
+                C1 = C1 & "," & Val(TextBoxMinSpeedM4.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxMaxSpeedM4.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxSlopeM4.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                 C1 = C1 & vbCr
                 MD2C4COM34.Write(C1)
                 MD2C4COM34.ReadTo("a")
             End If
+		Catch
+		End Try
+		Try
             If MD2C4PORT56 <> "" Then
                 C1 = "!" & MD2C4ID56 & "wv"
                 If MD2C4CONNECTOR56 = "a" Then C1 = C1 & "1" Else C1 = C1 & "3"
-                C1 = C1 & "," & Val(TextBoxMinSpeedM5.Text)
-                C1 = C1 & "," & Val(TextBoxMaxSpeedM5.Text)
-                C1 = C1 & "," & Val(TextBoxSlopeM5.Text)
+                C1 = C1 & "," & Val(TextBoxMinSpeedM5.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxMaxSpeedM5.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxSlopeM5.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                 C1 = C1 & vbCr
                 MD2C4COM56.Write(C1)
                 MD2C4COM56.ReadTo("a")
                 C1 = "!" & MD2C4ID56 & "wv"
                 If MD2C4CONNECTOR56 = "a" Then C1 = C1 & "2" Else C1 = C1 & "4"
-                C1 = C1 & "," & Val(TextBoxMinSpeedM6.Text)
-                C1 = C1 & "," & Val(TextBoxMaxSpeedM6.Text)
-                C1 = C1 & "," & Val(TextBoxSlopeM6.Text)
+                C1 = C1 & "," & Val(TextBoxMinSpeedM6.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxMaxSpeedM6.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+                C1 = C1 & "," & Val(TextBoxSlopeM6.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                 C1 = C1 & vbCr
                 MD2C4COM56.Write(C1)
                 MD2C4COM56.ReadTo("a")
@@ -226,6 +239,9 @@ Partial Public Class MD2xp
 				MD2C4COM12.Write (C1)
 				MD2C4COM12.ReadTo ("a")
 			End If
+		Catch
+		End Try
+		Try
             If MD2C4PORT34 <> "" Then
                 C1 = "!" & MD2C4ID34 & "wk"
                 If MD2HOLD = 0 Then C1 = C1 & "0,5" Else C1 = C1 & "1,5"
@@ -233,6 +249,9 @@ Partial Public Class MD2xp
                 MD2C4COM34.Write (C1)
 				MD2C4COM34.ReadTo ("a")
 			End If
+		Catch
+		End Try
+		Try
             If MD2C4PORT56 <> "" Then
                 C1 = "!" & MD2C4ID56 & "wk"
                 If MD2HOLD = 0 Then C1 = C1 & "0,5" Else C1 = C1 & "1,5"

@@ -616,13 +616,18 @@ Partial Public Class MD2xp
         ' not reported to the next reader.
         GetAsyncKeyState(17) 'this line checks for whether contol is pressed
         MD2SEQRUN()
+        ' SetForms can switch a pair's boxes to match the run, and their handlers set MD2STATUS,
+        ' so the run's own status is put back after it.
+        Dim RunStatus As String = MD2STATUS
         SetForms()
+        MD2STATUS = RunStatus
         ShowStatus(MD2STATUS)
         ' Any status other than "O" means the run stopped early. The message shows the status
         ' text, the position and the command in progress.
         If Not MD2STATUS = "O" Then
             MessageBox.Show("Sequence Aborted" & vbNewLine & Me.LabelStatus.Text & vbNewLine & "Location: " & CStr(MD2POINTER) & vbNewLine & "Command: " & MD2COMMAND, "Sequence Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            TextBoxSequence.SelectionStart = MD2POINTER
+            ' SelectionStart counts from 0 while MD2POINTER counts from 1.
+            TextBoxSequence.SelectionStart = MD2POINTER - 1
         End If
         Me.Cursor = Cursors.Default
     End Sub
@@ -636,14 +641,16 @@ Partial Public Class MD2xp
         ' Only the selected text runs. An empty selection gives an empty MD2SEQUENCE.
         MD2SEQUENCE = TextBoxSequence.SelectedText
         ' MD2POINTER here counts from the start of the selection, not from the start of the whole
-        ' text.
+        ' text, so the caret is placed from the selection's start.
         MD2POINTER = 1
         MD2SEQRUN()
+        Dim RunStatus As String = MD2STATUS
         SetForms()
+        MD2STATUS = RunStatus
         ShowStatus(MD2STATUS)
         If Not MD2STATUS = "O" Then
             MessageBox.Show("Sequence Aborted" & vbNewLine & Me.LabelStatus.Text & vbNewLine & "Location: " & CStr(MD2POINTER) & vbNewLine & "Command: " & MD2COMMAND, "Sequence Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            TextBoxSequence.SelectionStart = MD2POINTER
+            TextBoxSequence.SelectionStart += MD2POINTER - 1
         End If
         Me.Cursor = Cursors.Default
     End Sub

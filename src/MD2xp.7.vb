@@ -12,13 +12,15 @@ Partial Public Class MD2xp
         ' SelectionStart counts from 0 while MD2POINTER counts from 1, hence the +1.
         MD2POINTER = TextBoxSequence.SelectionStart + 1
         MD2SEQRUN()
+        Dim RunStatus As String = MD2STATUS
         SetForms()
+        MD2STATUS = RunStatus
         ShowStatus(MD2STATUS)
         ' "O" is normal completion; any other status shows where the run stopped and moves the
         ' caret there.
         If MD2STATUS <> "O" Then  'abnormal termination
             MessageBox.Show("Sequence Aborted" & vbNewLine & LabelStatus.Text & vbNewLine & "Sequence Aborted" & vbNewLine & "Location: " & MD2POINTER & vbNewLine & "Command: " & MD2COMMAND, "Sequence Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            TextBoxSequence.SelectionStart = MD2POINTER
+            TextBoxSequence.SelectionStart = MD2POINTER - 1
         End If
         Cursor = Cursors.Default
     End Sub

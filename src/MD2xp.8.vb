@@ -180,7 +180,7 @@ Partial Public Class MD2xp
 
         ' Check if the selected file exists and if not exit the sub
 
-        If Dir("md2xp" & QRFN & ".bas") = "" Then
+        If Dir(Application.StartupPath & "\md2xp" & QRFN & ".bas") = "" Then
 
             MessageBox.Show("Sequence file " & "md2xp" & QRFN & ".bas Doesn't Exist" & vbCrLf & _
                         "The file can be created in the Sequence Editor using Save-As", _
@@ -265,9 +265,11 @@ Partial Public Class MD2xp
 
         MD2SEQRUN()
 
-        ' Show the new positions and the status
+        ' Show the new positions and the status, which SetForms' box handlers would overwrite
 
+        Dim RunStatus As String = MD2STATUS
         SetForms()
+        MD2STATUS = RunStatus
         ShowStatus(MD2STATUS)
 
         ' Test the new Status and put up a message if Aborted
@@ -283,8 +285,8 @@ Partial Public Class MD2xp
                             MessageBoxIcon.Warning)
 
             ' Moves the caret to the reported location so the user can see where the sequence
-            ' stopped.
-            TextBoxSequence.SelectionStart = MD2POINTER
+            ' stopped. SelectionStart counts from 0 while MD2POINTER counts from 1.
+            TextBoxSequence.SelectionStart = MD2POINTER - 1
 
         End If
 
@@ -405,45 +407,55 @@ Partial Public Class MD2xp
 
         myPort.Open()
 
-        ' Sends ESC, waits 100 ms, then discards input, so the version reply below isn't mixed
-        ' with bytes already waiting on the port.
-        myPort.Write(Chr(27))
+        ' The port is closed however the test ends, so a later click can open it again.
+        myPort.ReadTimeout = 1000
+        Try
 
-        System.Threading.Thread.Sleep(100)
+            ' Sends ESC, waits 100 ms, then discards input, so the version reply below isn't mixed
+            ' with bytes already waiting on the port.
+            myPort.Write(Chr(27))
 
-        myPort.DiscardInBuffer()
+            System.Threading.Thread.Sleep(100)
 
-        myPort.Write("!1fv" & Chr(13))
+            myPort.DiscardInBuffer()
 
-        ' Blocks until a carriage return arrives. The text before it is shown as the firmware
-        ' version.
-        A = "C4 Firmware: V" & myPort.ReadTo(Chr(13)) & vbCrLf
+            myPort.Write("!1fv" & Chr(13))
 
-        MessageBox.Show(A, "C4 Version")
+            ' Waits up to 1 s for a carriage return. The text before it is shown as the firmware
+            ' version; a controller that is off or silent ends the test with a timeout error.
+            A = "C4 Firmware: V" & myPort.ReadTo(Chr(13)) & vbCrLf
+            ' The moves below take as long as the controller needs, so their replies have no time
+            ' limit.
+            myPort.ReadTimeout = IO.Ports.SerialPort.InfiniteTimeout
 
-        ' Each of the 255 commands is sent only after the controller answers the previous one with
-        ' "o". Other bytes are read and ignored.
-        For I = 1 To 255
+            MessageBox.Show(A, "C4 Version")
 
-            myPort.Write("!1m2f339n" & vbCr)
+            ' Each of the 255 commands is sent only after the controller answers the previous one with
+            ' "o". Other bytes are read and ignored.
+            For I = 1 To 255
 
+                myPort.Write("!1m2f339n" & vbCr)
+
+                Do
+
+                    A = Chr(myPort.ReadByte)
+
+                Loop Until A = "o"
+
+            Next
+
+            myPort.Write("!1m2r86445n" & vbCr)
+
+
+            ' Waits for the same "o" reply after the final command.
             Do
 
                 A = Chr(myPort.ReadByte)
 
             Loop Until A = "o"
-
-        Next
-
-        myPort.Write("!1m2r86445n" & vbCr)
-
-
-        ' Waits for the same "o" reply after the final command.
-        Do
-
-            A = Chr(myPort.ReadByte)
-
-        Loop Until A = "o"
+        Finally
+            myPort.Close()
+        End Try
 
     End Sub
 

@@ -6,7 +6,7 @@ Partial Module ModuleMD2
     Public Sub MD2OUTPUTS()
 
         ' Status codes: "O" = done, "E" = outputs disabled for that pair, "P" = unsupported
-        ' connector. The load routine sets "F" for a bad file.
+        ' connector or no answer from the controller. The load routine sets "F" for a bad file.
         MD2STATUS = "O"
 
         'Assign bit pattern for selected port
@@ -27,15 +27,15 @@ Partial Module ModuleMD2
                             ' The command ends with a carriage return (Chr(13)). The controller
                             ' answers with text containing "a", which the next line waits for.
                             MD2C4COM12.Write("!" & MD2C4ID12 & "o1,0" & Chr(13))
-                            ' Blocks until "a" arrives. A timeout or closed port throws, but the
-                            ' Catch swallows it, so status stays "O" even though the controller
-                            ' may not have switched.
+                            ' Blocks until "a" arrives. A timeout or closed port throws, and the
+                            ' Catch sets status "P", since the controller may not have switched.
                             MD2C4COM12.ReadTo("a")
                         Else
                             MD2STATUS = "P"
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -56,6 +56,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -76,6 +77,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -96,6 +98,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -116,6 +119,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -136,6 +140,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -156,6 +161,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -176,6 +182,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -196,6 +203,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -216,6 +224,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -236,6 +245,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -256,6 +266,7 @@ Partial Module ModuleMD2
                             Exit Sub
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
                 End If
             End If
@@ -337,34 +348,37 @@ Partial Module ModuleMD2
             Input(FileNum, MD2LASTDIR(I))
         Next
 
-        Input(FileNum, MD2GRIDBEGINX)
-        Input(FileNum, MD2GRIDBEGINY)
-        Input(FileNum, MD2GRIDSPACEX)
-        Input(FileNum, MD2GRIDSPACEY)
-        Input(FileNum, MD2GRIDTARGETX)
-        Input(FileNum, MD2GRIDTARGETY)
-        Input(FileNum, MD2CIRCLERADIUSX)
-        Input(FileNum, MD2CIRCLERADIUSY)
-        Input(FileNum, MD2CIRCLECENTERX)
-        Input(FileNum, MD2CIRCLECENTERY)
-        Input(FileNum, MD2CIRCLESTART)
-        Input(FileNum, MD2CIRCLEARC)
-        Input(FileNum, MD2CIRCLECHORD)
-        Input(FileNum, MD2PORT12)
-        Input(FileNum, MD2PORT34)
-        Input(FileNum, MD2PORT56)
-        Input(FileNum, MD2C4PORT12)
-        Input(FileNum, MD2C4PORT34)
-        Input(FileNum, MD2C4PORT56)
-        Input(FileNum, MD2C4ID12)
-        Input(FileNum, MD2C4ID34)
-        Input(FileNum, MD2C4ID56)
-        Input(FileNum, MD2C4CONNECTOR12)
-        Input(FileNum, MD2C4CONNECTOR34)
-        Input(FileNum, MD2C4CONNECTOR56)
-        Input(FileNum, MD2C4BAUD12)
-        Input(FileNum, MD2C4BAUD34)
-        Input(FileNum, MD2C4BAUD56)
+        ' A failed check leaves the rest of the file unread, since its fields no longer line up.
+        If MD2STATUS = "O" Then
+            Input(FileNum, MD2GRIDBEGINX)
+            Input(FileNum, MD2GRIDBEGINY)
+            Input(FileNum, MD2GRIDSPACEX)
+            Input(FileNum, MD2GRIDSPACEY)
+            Input(FileNum, MD2GRIDTARGETX)
+            Input(FileNum, MD2GRIDTARGETY)
+            Input(FileNum, MD2CIRCLERADIUSX)
+            Input(FileNum, MD2CIRCLERADIUSY)
+            Input(FileNum, MD2CIRCLECENTERX)
+            Input(FileNum, MD2CIRCLECENTERY)
+            Input(FileNum, MD2CIRCLESTART)
+            Input(FileNum, MD2CIRCLEARC)
+            Input(FileNum, MD2CIRCLECHORD)
+            Input(FileNum, MD2PORT12)
+            Input(FileNum, MD2PORT34)
+            Input(FileNum, MD2PORT56)
+            Input(FileNum, MD2C4PORT12)
+            Input(FileNum, MD2C4PORT34)
+            Input(FileNum, MD2C4PORT56)
+            Input(FileNum, MD2C4ID12)
+            Input(FileNum, MD2C4ID34)
+            Input(FileNum, MD2C4ID56)
+            Input(FileNum, MD2C4CONNECTOR12)
+            Input(FileNum, MD2C4CONNECTOR34)
+            Input(FileNum, MD2C4CONNECTOR56)
+            Input(FileNum, MD2C4BAUD12)
+            Input(FileNum, MD2C4BAUD34)
+            Input(FileNum, MD2C4BAUD56)
+        End If
         FileClose(FileNum)
 
         ' Restores default error handling, so errors after this point are no longer turned into

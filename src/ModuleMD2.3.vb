@@ -393,17 +393,17 @@ Partial Module ModuleMD2
             RAMP = 0
             FREQ = MD2MAXSPEED(x)
         Else
-            i = 0
-            ' Finds the first table entry whose velocity does not exceed the requested speed, then
-            ' interpolates the delay linearly between entries i-1 and i. gg is the fraction of the
-            ' way from i-1 to i.
+            i = 1
+            ' Finds the first table entry after entry 0 whose velocity does not exceed the requested
+            ' speed, then interpolates the delay linearly between entries i-1 and i, as the home
+            ' search does. gg is the fraction of the way from i-1 to i.
             Do
                 If MD2MINSPEED(x) * MD2UNITS(x) >= MD2VELOCITY(i) Then Exit Do
                 i += 1
             Loop Until i > 62
             gg = (MD2MINSPEED(x) * MD2UNITS(x) - MD2VELOCITY(i - 1)) / (MD2VELOCITY(i) - MD2VELOCITY(i - 1))
             FREQMIN = Int((MD2DELAY(i) - MD2DELAY(i - 1)) * gg + MD2DELAY(i - 1) + 0.5)
-            i = 0
+            i = 1
             Do
                 If MD2MAXSPEED(x) * MD2UNITS(x) >= MD2VELOCITY(i) Then Exit Do
                 i += 1

@@ -16,9 +16,10 @@ Partial Module ModuleMD2
                     Out(MD2PORT12 + 2, 4)
                     Dim StartTime As Single
                     ' Timer counts seconds as a Single, so this busy-waits about 0.2 s between the
-                    ' two control-register writes.
+                    ' two control-register writes. Past midnight Timer starts again from 0, so a day
+                    ' is added to it then.
                     StartTime = Microsoft.VisualBasic.Timer + 0.2
-                    Do Until Microsoft.VisualBasic.Timer > StartTime
+                    Do Until Microsoft.VisualBasic.Timer + If(Microsoft.VisualBasic.Timer < StartTime - 0.2, 86400, 0) > StartTime
                     Loop
                     Out(MD2PORT12 + 2, 12)
                     MD2ENABLED12 = 0
@@ -27,32 +28,35 @@ Partial Module ModuleMD2
                 End If
 
                 If MD2C4PORT12 <> "" Then
+                    MD2STATUS = "O"
                     Try
                         If MD2C4CONNECTOR12 = "a" Then
-                            MD2C4COM12.Write("!1we10" & vbCr)
+                            MD2C4COM12.Write("!" & MD2C4ID12 & "we10" & vbCr)
                             ' ReadTo blocks until "a" arrives or the 300 ms ReadTimeout set in
-                            ' MD2ON runs out. A timeout or other failure is swallowed, any
-                            ' remaining command is skipped, and the pair is still marked off.
+                            ' MD2ON runs out. A timeout or other failure skips any remaining
+                            ' command and ends with status "P", though the pair is still marked
+                            ' off.
                             MD2C4COM12.ReadTo("a")
-                            MD2C4COM12.Write("!1we20" & vbCr)
+                            MD2C4COM12.Write("!" & MD2C4ID12 & "we20" & vbCr)
                             MD2C4COM12.ReadTo("a")
                         End If
 
                         If MD2C4CONNECTOR12 = "b" Then
-                            MD2C4COM12.Write("!1we30" & vbCr)
+                            MD2C4COM12.Write("!" & MD2C4ID12 & "we30" & vbCr)
                             MD2C4COM12.ReadTo("a")
-                            MD2C4COM12.Write("!1we40" & vbCr)
+                            MD2C4COM12.Write("!" & MD2C4ID12 & "we40" & vbCr)
                             MD2C4COM12.ReadTo("a")
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
 
                     MD2ENABLED12 = 0
-                    MD2STATUS = "O"
 
-                    ' Only the first pair with a matching port name is checked.
+                    ' The connection is closed only when neither other pair with a matching port
+                    ' name is still enabled.
                     If MD2C4PORT12 = MD2C4PORT34 Then
-                        If Not MD2ENABLED34 Then
+                        If Not MD2ENABLED34 And (MD2C4PORT12 <> MD2C4PORT56 Or MD2ENABLED56 = 0) Then
                             Try
                                 MD2C4COM12.Close()
                             Catch ex As Exception
@@ -101,7 +105,7 @@ Partial Module ModuleMD2
                     Out(MD2PORT34 + 2, 4)
                     Dim StartTime As Single
                     StartTime = Microsoft.VisualBasic.Timer + 0.2
-                    Do Until Microsoft.VisualBasic.Timer > StartTime
+                    Do Until Microsoft.VisualBasic.Timer + If(Microsoft.VisualBasic.Timer < StartTime - 0.2, 86400, 0) > StartTime
                     Loop
                     Out(MD2PORT34 + 2, 12)
                     MD2ENABLED34 = 0
@@ -110,28 +114,29 @@ Partial Module ModuleMD2
                 End If
 
                 If MD2C4PORT34 <> "" Then
+                    MD2STATUS = "O"
                     Try
                         If MD2C4CONNECTOR34 = "a" Then
-                            MD2C4COM34.Write("!1we10" & vbCr)
+                            MD2C4COM34.Write("!" & MD2C4ID34 & "we10" & vbCr)
                             MD2C4COM34.ReadTo("a")
-                            MD2C4COM34.Write("!1we20" & vbCr)
+                            MD2C4COM34.Write("!" & MD2C4ID34 & "we20" & vbCr)
                             MD2C4COM34.ReadTo("a")
                         End If
 
                         If MD2C4CONNECTOR34 = "b" Then
-                            MD2C4COM34.Write("!1we30" & vbCr)
+                            MD2C4COM34.Write("!" & MD2C4ID34 & "we30" & vbCr)
                             MD2C4COM34.ReadTo("a")
-                            MD2C4COM34.Write("!1we40" & vbCr)
+                            MD2C4COM34.Write("!" & MD2C4ID34 & "we40" & vbCr)
                             MD2C4COM34.ReadTo("a")
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
 
                     MD2ENABLED34 = 0
-                    MD2STATUS = "O"
 
                     If MD2C4PORT34 = MD2C4PORT12 Then
-                        If Not MD2ENABLED12 Then
+                        If Not MD2ENABLED12 And (MD2C4PORT34 <> MD2C4PORT56 Or MD2ENABLED56 = 0) Then
                             Try
                                 MD2C4COM34.Close()
                             Catch ex As Exception
@@ -176,7 +181,7 @@ Partial Module ModuleMD2
                     Out(MD2PORT56 + 2, 4)
                     Dim StartTime As Single
                     StartTime = Microsoft.VisualBasic.Timer + 0.2
-                    Do Until Microsoft.VisualBasic.Timer > StartTime
+                    Do Until Microsoft.VisualBasic.Timer + If(Microsoft.VisualBasic.Timer < StartTime - 0.2, 86400, 0) > StartTime
                     Loop
                     Out(MD2PORT56 + 2, 12)
                     MD2ENABLED56 = 0
@@ -185,28 +190,29 @@ Partial Module ModuleMD2
                 End If
 
                 If MD2C4PORT56 <> "" Then
+                    MD2STATUS = "O"
                     Try
                         If MD2C4CONNECTOR56 = "a" Then
-                            MD2C4COM56.Write("!1we10" & vbCr)
+                            MD2C4COM56.Write("!" & MD2C4ID56 & "we10" & vbCr)
                             MD2C4COM56.ReadTo("a")
-                            MD2C4COM56.Write("!1we20" & vbCr)
+                            MD2C4COM56.Write("!" & MD2C4ID56 & "we20" & vbCr)
                             MD2C4COM56.ReadTo("a")
                         End If
 
                         If MD2C4CONNECTOR56 = "b" Then
-                            MD2C4COM56.Write("!1we30" & vbCr)
+                            MD2C4COM56.Write("!" & MD2C4ID56 & "we30" & vbCr)
                             MD2C4COM56.ReadTo("a")
-                            MD2C4COM56.Write("!1we40" & vbCr)
+                            MD2C4COM56.Write("!" & MD2C4ID56 & "we40" & vbCr)
                             MD2C4COM56.ReadTo("a")
                         End If
                     Catch ex As Exception
+                        MD2STATUS = "P"
                     End Try
 
                     MD2ENABLED56 = 0
-                    MD2STATUS = "O"
 
                     If MD2C4PORT56 = MD2C4PORT12 Then
-                        If Not MD2ENABLED12 Then
+                        If Not MD2ENABLED12 And (MD2C4PORT56 <> MD2C4PORT34 Or MD2ENABLED34 = 0) Then
                             Try
                                 MD2C4COM56.Close()
                             Catch ex As Exception

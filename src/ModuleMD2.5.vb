@@ -461,7 +461,8 @@ CALLOADERR:
 
 			If (MD2CHAR = "'") Or (MD2CHAR = "$") Then
 				Do
-					If MD2POINTER > Len(MD2SEQUENCE) Then Exit Do
+					' A comment that ends the text ends like one closed by a carriage return.
+					If MD2POINTER > Len(MD2SEQUENCE) Then MD2CHAR = ControlChars.Cr : Exit Do
 					MD2CHAR = Mid(MD2SEQUENCE, MD2POINTER, 1)
 					MD2POINTER += 1
 					' The terminator that ends a comment is kept in MD2CHAR, so it falls through

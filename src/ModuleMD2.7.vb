@@ -352,9 +352,10 @@ Partial Module ModuleMD2
                 'Set tempTime At
                 MD2TIMETEMP = Microsoft.VisualBasic.Timer
                 ' Timer counts seconds since midnight. For example, "SLEEP2.5" spins until Timer
-                ' passes the start value plus 2.5, blocking this thread the whole time.
+                ' passes the start value plus 2.5, blocking this thread the whole time. Past
+                ' midnight Timer starts again from 0, so a day is added to it then.
                 Do
-                Loop Until Microsoft.VisualBasic.Timer > (MD2TIMETEMP + Val(Right(MD2CMD, Len(MD2CMD) - 5)))
+                Loop Until Microsoft.VisualBasic.Timer + If(Microsoft.VisualBasic.Timer < MD2TIMETEMP, 86400, 0) > (MD2TIMETEMP + Val(Right(MD2CMD, Len(MD2CMD) - 5)))
 
             End If
             MD2STATUS = "O" 'reset the sequence pointer to see if we have another command here...
@@ -428,38 +429,38 @@ Partial Module ModuleMD2
             If MD2VALUE = "" Then Exit Sub
             MD2HOLD = Val(MD2VALUE)
             ' Status is set to "O" before the port writes, so the sequence moves on even when a
-            ' write or read fails. Any nonzero value selects the "!1wk1,5" branch.
+            ' write or read fails. Any nonzero value selects the "wk1,5" branch.
             MD2STATUS = "O"
             'here we add the command to affect system hold status
             Try
                 If MD2HOLD = 0 Then
                     ' A controller whose port name is empty is skipped.
                     If MD2C4PORT12 <> "" Then
-                        MD2C4COM12.Write("!1wk0,5" & Chr(13)) 'activate the move... hold will then stop the sequencer by setting hold 1
+                        MD2C4COM12.Write("!" & MD2C4ID12 & "wk0,5" & Chr(13)) 'activate the move... hold will then stop the sequencer by setting hold 1
                         ' ReadTo blocks until an "a" arrives or the port's read timeout raises an
                         ' exception. Any exception skips the ports after this one in the list, and
                         ' it is swallowed by the empty Catch.
                         MD2C4COM12.ReadTo("a")
                     End If
                     If MD2C4PORT34 <> "" Then
-                        MD2C4COM34.Write("!1wk0,5" & Chr(13)) 'activate the move... hold will then stop the sequencer by setting hold 1
+                        MD2C4COM34.Write("!" & MD2C4ID34 & "wk0,5" & Chr(13)) 'activate the move... hold will then stop the sequencer by setting hold 1
                         MD2C4COM34.ReadTo("a")
                     End If
                     If MD2C4PORT56 <> "" Then
-                        MD2C4COM56.Write("!1wk0,5" & Chr(13)) 'activate the move... hold will then stop the sequencer by setting hold 1
+                        MD2C4COM56.Write("!" & MD2C4ID56 & "wk0,5" & Chr(13)) 'activate the move... hold will then stop the sequencer by setting hold 1
                         MD2C4COM56.ReadTo("a")
                     End If
                 Else
                     If MD2C4PORT12 <> "" Then
-                        MD2C4COM12.Write("!1wk1,5" & Chr(13)) 'deactivate the move (hold)... 
+                        MD2C4COM12.Write("!" & MD2C4ID12 & "wk1,5" & Chr(13)) 'deactivate the move (hold)... 
                         MD2C4COM12.ReadTo("a")
                     End If
                     If MD2C4PORT34 <> "" Then
-                        MD2C4COM34.Write("!1wk1,5" & Chr(13)) 'deactivate the move (hold)... 
+                        MD2C4COM34.Write("!" & MD2C4ID34 & "wk1,5" & Chr(13)) 'deactivate the move (hold)... 
                         MD2C4COM34.ReadTo("a")
                     End If
                     If MD2C4PORT56 <> "" Then
-                        MD2C4COM56.Write("!1wk1,5" & Chr(13)) 'deactivate the move (hold)... 
+                        MD2C4COM56.Write("!" & MD2C4ID56 & "wk1,5" & Chr(13)) 'deactivate the move (hold)... 
                         MD2C4COM56.ReadTo("a")
                     End If
                 End If
@@ -574,14 +575,15 @@ Partial Module ModuleMD2
             If MD2VALUE = "" Or MD2SUBSCRIPT = "" Then Exit Sub
             MD2MAXSPEED(Val(MD2SUBSCRIPT)) = Val(MD2VALUE)
             ' Speed and slope changes are passed to MD2SEQSETVEL for the same motor subscript
-            ' right away. Position, target and limit settings are only stored.
-            MD2SEQSETVEL(Val(MD2SUBSCRIPT))
+            ' right away, which sets "P" when the controller does not take them. Position,
+            ' target and limit settings are only stored.
             MD2STATUS = "O"
+            MD2SEQSETVEL(Val(MD2SUBSCRIPT))
         ElseIf Left(MD2CMD, 12) = "MD2MINSPEED(" Then
             If MD2VALUE = "" Or MD2SUBSCRIPT = "" Then Exit Sub
             MD2MINSPEED(Val(MD2SUBSCRIPT)) = Val(MD2VALUE)
-            MD2SEQSETVEL(Val(MD2SUBSCRIPT))
             MD2STATUS = "O"
+            MD2SEQSETVEL(Val(MD2SUBSCRIPT))
         ElseIf Left(MD2CMD, 13) = "MD2MOTORNAME(" Then
             If MD2SUBSCRIPT = "" Then Exit Sub
             ' The offset 16 is the 13 characters of "MD2MOTORNAME(" plus a one-digit subscript,
@@ -597,8 +599,8 @@ Partial Module ModuleMD2
         ElseIf Left(MD2CMD, 9) = "MD2SLOPE(" Then
             If MD2VALUE = "" Or MD2SUBSCRIPT = "" Then Exit Sub
             MD2SLOPE(Val(MD2SUBSCRIPT)) = Val(MD2VALUE)
-            MD2SEQSETVEL(Val(MD2SUBSCRIPT))
             MD2STATUS = "O"
+            MD2SEQSETVEL(Val(MD2SUBSCRIPT))
         ElseIf Left(MD2CMD, 10) = "MD2TARGET(" Then
             If MD2VALUE = "" Or MD2SUBSCRIPT = "" Then Exit Sub
             MD2TARGET(Val(MD2SUBSCRIPT)) = Val(MD2VALUE)

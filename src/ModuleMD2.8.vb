@@ -16,8 +16,8 @@ Module ModuleMD2
     ''' </summary>
     Public Sub MD2SEQSETVEL(ByVal M As Integer)
         Dim CADENA As String = ""
-        ' Any exception, including a read timeout or a closed port, is swallowed, so the caller
-        ' gets no sign that the profile was not sent.
+        ' Any exception, including a read timeout or a closed port, sets status "P", so the caller
+        ' knows that the profile was not sent.
         Try
             ' An empty port name skips this pair without writing or waiting.
             If M = 1 And MD2C4PORT12 <> "" Then
@@ -31,11 +31,11 @@ Module ModuleMD2
                 End If
 
                 ' With ID "01", connector "a", min 10, max 200 and slope 5 this builds
-                ' "!01wv1,10,200,5" and a carriage return. CStr uses the current culture's number
-                ' format.
-                CADENA = CADENA & "," & CStr(MD2MINSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2MAXSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2SLOPE(M))
+                ' "!01wv1,10,200,5" and a carriage return. The numbers are written with a decimal
+                ' point whatever the current culture, so a fraction adds no comma.
+                CADENA = CADENA & "," & MD2MINSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2MAXSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2SLOPE(M).ToString(Globalization.CultureInfo.InvariantCulture)
                 CADENA = CADENA & Chr(13)
                 MD2C4COM12.Write(CADENA)
                 ' Blocks until the controller sends "a"; the reply text before it is read and
@@ -51,9 +51,9 @@ Module ModuleMD2
                     CADENA = CADENA & "4"
                 End If
 
-                CADENA = CADENA & "," & CStr(MD2MINSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2MAXSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2SLOPE(M))
+                CADENA = CADENA & "," & MD2MINSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2MAXSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2SLOPE(M).ToString(Globalization.CultureInfo.InvariantCulture)
                 CADENA = CADENA & Chr(13)
                 MD2C4COM12.Write(CADENA)
                 MD2C4COM12.ReadTo("a")
@@ -66,9 +66,9 @@ Module ModuleMD2
                     CADENA = CADENA & "3"
                 End If
 
-                CADENA = CADENA & "," & CStr(MD2MINSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2MAXSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2SLOPE(M))
+                CADENA = CADENA & "," & MD2MINSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2MAXSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2SLOPE(M).ToString(Globalization.CultureInfo.InvariantCulture)
                 CADENA = CADENA & Chr(13)
                 MD2C4COM34.Write(CADENA)
                 MD2C4COM34.ReadTo("a")
@@ -81,9 +81,9 @@ Module ModuleMD2
                     CADENA = CADENA & "4"
                 End If
 
-                CADENA = CADENA & "," & CStr(MD2MINSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2MAXSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2SLOPE(M))
+                CADENA = CADENA & "," & MD2MINSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2MAXSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2SLOPE(M).ToString(Globalization.CultureInfo.InvariantCulture)
                 CADENA = CADENA & Chr(13)
                 MD2C4COM34.Write(CADENA)
                 MD2C4COM34.ReadTo("a")
@@ -96,9 +96,9 @@ Module ModuleMD2
                     CADENA = CADENA & "3"
                 End If
 
-                CADENA = CADENA & "," & CStr(MD2MINSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2MAXSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2SLOPE(M))
+                CADENA = CADENA & "," & MD2MINSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2MAXSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2SLOPE(M).ToString(Globalization.CultureInfo.InvariantCulture)
                 CADENA = CADENA & Chr(13)
                 MD2C4COM56.Write(CADENA)
                 MD2C4COM56.ReadTo("a")
@@ -111,14 +111,15 @@ Module ModuleMD2
                     CADENA = CADENA & "4"
                 End If
 
-                CADENA = CADENA & "," & CStr(MD2MINSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2MAXSPEED(M))
-                CADENA = CADENA & "," & CStr(MD2SLOPE(M))
+                CADENA = CADENA & "," & MD2MINSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2MAXSPEED(M).ToString(Globalization.CultureInfo.InvariantCulture)
+                CADENA = CADENA & "," & MD2SLOPE(M).ToString(Globalization.CultureInfo.InvariantCulture)
                 CADENA = CADENA & Chr(13)
                 MD2C4COM56.Write(CADENA)
                 MD2C4COM56.ReadTo("a")
             End If
         Catch
+            MD2STATUS = "P"
         End Try
     End Sub
 End Module

@@ -348,7 +348,7 @@ MD2FILEERROR:
                 Else
                     MD2LASTDIR(MD2MOTOR) = -1
                 End If
-                MD2POSITION(MD2MOTOR) = 0
+                If MD2STATUS = "O" Then MD2POSITION(MD2MOTOR) = 0
                 Exit Sub
             End If
         End If
@@ -384,7 +384,7 @@ MD2FILEERROR:
                 Else
                     MD2LASTDIR(MD2MOTOR) = -1
                 End If
-                MD2POSITION(MD2MOTOR) = 0
+                If MD2STATUS = "O" Then MD2POSITION(MD2MOTOR) = 0
                 Exit Sub
             End If
         End If
@@ -420,7 +420,7 @@ MD2FILEERROR:
                 Else
                     MD2LASTDIR(MD2MOTOR) = -1
                 End If
-                MD2POSITION(MD2MOTOR) = 0
+                If MD2STATUS = "O" Then MD2POSITION(MD2MOTOR) = 0
                 Exit Sub
             End If
         End If
@@ -540,8 +540,9 @@ MD2ADC:
             For MD2MOVES = 1 To MD2DELAY1
             Next
         Loop
-        ' Backs off the opposite way until the sense bit is set again.
-        Do While (Inp(TEMPPORT + 1) And MD2SENSE) = 0
+        ' Backs off the opposite way until the sense bit is set again. After a Ctrl abort
+        ' (status K) neither this nor the offset runs, and the position is not zeroed.
+        Do While (Inp(TEMPPORT + 1) And MD2SENSE) = 0 And MD2STATUS <> "K"
             If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
                 MD2STATUS = "K"
                 Exit Do
@@ -556,7 +557,7 @@ MD2ADC:
         ' Then moves MD2HOMEOFFSET further the same way. For example, 1.5 units at 200 steps per
         ' unit is 300 steps.
         MD2MOVES = Int(MD2HOMEOFFSET(MD2MOTOR) * MD2UNITS(MD2MOTOR))
-        Do While MD2MOVES <> 0
+        Do While MD2MOVES <> 0 And MD2STATUS <> "K"
             If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
                 MD2STATUS = "K"
                 Exit Do
@@ -576,7 +577,7 @@ MD2ADC:
         Else
             MD2LASTDIR(MD2MOTOR) = -1
         End If
-        MD2POSITION(MD2MOTOR) = 0
+        If MD2STATUS = "O" Then MD2POSITION(MD2MOTOR) = 0
         If Not MD2HOLD Then
             Out(TEMPPORT, &HFF)
         End If

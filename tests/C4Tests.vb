@@ -40,6 +40,31 @@ Public Class C4Tests
         Assert.Equal(0, MD2ENABLED12)
         Assert.Equal(New String() {"!1we10", "!1we20"}, Received())
         Assert.False(MD2C4COM12.IsOpen)
+
+        ' A pair switched off leaves the shared connection open while another pair on it is on.
+        MD2C4PORT34 = Port : MD2C4PORT56 = Port : MD2C4ID56 = "1" : MD2C4CONNECTOR56 = "b"
+        Form.CheckBoxEnabled12.Checked = True
+        Form.CheckBoxEnabled56.Checked = True
+        Form.CheckBoxEnabled12.Checked = False
+        Assert.True(MD2C4COM56.IsOpen)
+        Form.CheckBoxEnabled56.Checked = False
+        MD2C4PORT34 = "" : MD2C4PORT56 = ""
+
+        ' Switching off goes to the pair's own ID, and a controller that does not answer is shown.
+        Form.CheckBoxEnabled12.Checked = True
+        MD2C4COM12.Write("!!wi2" & vbCr) : MD2C4COM12.ReadTo("a")
+        MD2C4ID12 = "2"
+        Received()
+        Form.CheckBoxEnabled12.Checked = False
+        Dim Status = MD2STATUS
+        MD2C4ID12 = "1"
+        Form.CheckBoxEnabled12.Checked = True
+        MD2C4COM12.Write("!!wi1" & vbCr) : MD2C4COM12.ReadTo("a")
+        Assert.Equal("O", Status)
+        Assert.Equal(New String() {"!2we10", "!2we20"}, Received().Take(2).ToArray())
+        MD2C4COM12.Close()
+        Form.CheckBoxEnabled12.Checked = False
+        Assert.Equal("Port Not Available", Form.LabelStatus.Text)
     End Sub
 
     <Fact>
@@ -80,6 +105,12 @@ Public Class C4Tests
         Assert.Equal(New String() {"!1o2,1", "!1wy1"}, Received())
         Assert.True(Form.CheckBoxOut12.Checked)
 
+        MD2C4COM12.Close()
+        Form.CheckBoxOut11.Checked = True
+        Assert.False(Form.CheckBoxOut11.Checked)
+        Assert.Equal("Port Not Available", Form.LabelStatus.Text)
+        MD2C4COM12.Open()
+
         IO.File.WriteAllText(Environment.GetEnvironmentVariable("C4_INPUTS"), "0100100" & vbLf)
         App.Raise(Form.TimerIOScan, "OnTick")
         Assert.Equal(New String() {"Off", "On", "On", "Off", "Off"}, New String() {Form.LabelInput11.Text, Form.LabelInput12.Text, Form.LabelInput13.Text, Form.LabelInput14.Text, Form.LabelInput15.Text})
@@ -96,6 +127,35 @@ Public Class C4Tests
         End Using
         Threading.Thread.Sleep(200)
         Assert.Equal(New String() {"!1WK1,5", "!1wv2," & MD2MINSPEED(2) & "," & MD2MAXSPEED(2) & ",7"}, Received())
+
+        ' Fractions go out with a decimal point in a culture that writes a comma, and the pairs
+        ' after one whose port is closed still get their settings.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Form.TextBoxSequence.Text = "MD2SLOPE(2)=7.5" & vbCrLf
+        App.Click(Form.ButtonRunSequence)
+        Threading.Thread.Sleep(200)
+        Assert.Equal("!1wv2,200,800,7.5", Received().Single())
+        MD2C4PORT34 = "/dev/ttyNONE" : MD2C4PORT56 = Port : MD2C4ID56 = "1" : MD2C4CONNECTOR56 = "b"
+        Form.CheckBoxEnabled56.Checked = True
+        Form.TextBoxSlopeM1.Text = "2.5"
+        Form.Tabs.SelectedTab = Form.TabParameters
+        Form.Tabs.SelectedTab = Form.TabControl
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
+        Form.CheckBoxEnabled56.Checked = False
+        MD2C4PORT34 = "" : MD2C4PORT56 = ""
+        Dim Sent = Received()
+        Assert.Contains("!1wv1,200,800,2.5", Sent)
+        Assert.Contains(Sent, Function(L) L.StartsWith("!1wh3,"))
+        Assert.Contains(Sent, Function(L) L.StartsWith("!1wv3,"))
+        Assert.Equal(2 * Sent.Count(Function(L) L.StartsWith("!1wh1,")), Sent.Count(Function(L) L = "!1wk0,5"))
+
+        ' A setting the controller does not take stops the run.
+        MD2C4COM12.Close()
+        Form.TextBoxSequence.Text = "MD2SLOPE(2)=7" & vbCrLf
+        Using Boxes As New MessageBoxes()
+            App.Click(Form.ButtonRunSequence)
+            Assert.StartsWith("Sequence Aborted: Sequence Aborted" & vbCrLf & "Port Not Available", Boxes.Seen.Single())
+        End Using
     End Sub
 
     <Fact>
@@ -128,6 +188,7 @@ Public Class C4Tests
         C4.SelectedC4HexFile = HexFile
         App.Click(C4.ButtonC4Update)
         Assert.Contains("16 Bytes sent.", C4.LabelC4UpdateMessage.Text)
+        Threading.Thread.Sleep(200)
         Dim Boot = Received().Where(Function(L) L.StartsWith("boot")).ToArray()
         Assert.Equal("boot V", Boot(0))
         Assert.Equal(New String() {"boot c C", "boot C 94", "boot c 34", "boot C 0"}, Boot.Where(Function(L) L.StartsWith("boot c") Or L.StartsWith("boot C")).Take(4).ToArray())

@@ -40,7 +40,9 @@ Public Class MoreJobsTests
             Assert.Equal(Application.StartupPath & "\MD2xp2.bas", Form.LabelSequenceFile.Text)
             Assert.Equal(Drawing.Color.SkyBlue, Form.ButtonQuickRun2.BackColor)
             MD2MOTORNAME(4) = ""
+            Environment.CurrentDirectory = IO.Path.GetTempPath()
             Press(Keys.F2 Or Keys.Alt)
+            Environment.CurrentDirectory = Application.StartupPath
             Assert.Equal("QUICK", MD2MOTORNAME(4))
             App.Click(Form.ButtonQuickRun5)
             Assert.Equal(2, Boxes.Seen.Count)
@@ -119,6 +121,7 @@ Public Class MoreJobsTests
         App.Click(Form.ButtonHomeM1)
         Keyboard.Wait()
         Assert.Equal("K", MD2STATUS)
+        Assert.NotEqual(0.0F, MD2POSITION(1))
         Form.Tabs.SelectedTab = Form.TabParameters
         Form.TextBoxHomeOffsetM1.Text = "0"
         Form.Tabs.SelectedTab = Form.TabControl

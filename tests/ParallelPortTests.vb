@@ -184,6 +184,17 @@ Public Class ParallelPortTests
         Assert.Equal("0.5", Form.TextBoxBacklashM3.Text)
         Assert.True(Form.RadioButtonDouble.Checked)
         Assert.Equal(&H378, MD2PORT12)
+        Dim Lines = IO.File.ReadAllLines(MD2PARFILE)
+        Lines(0) = Lines(0).Replace(",0,-1,", ",5,-1,")
+        IO.File.WriteAllLines("bad.par", Lines)
+        MD2PARFILE = IO.Path.GetFullPath("bad.par")
+        MD2C4PORT12 = "none" : MD2PORT34 = 0
+        MD2PARLOAD()
+        Assert.Equal("F", MD2STATUS)
+        Assert.Equal("none", MD2C4PORT12)
+        Assert.Equal(0, MD2PORT34)
+        MD2PARFILE = IO.Path.GetFullPath("saved.par")
+        MD2PARLOAD()
         App.Raise(Form.LabelParameterFile, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
         Assert.Equal(MD2PARFILE, Clipboard.GetText())
     End Sub
@@ -231,6 +242,17 @@ Public Class ParallelPortTests
         Form.Tabs.SelectedTab = Form.TabParameters
         Form.Tabs.SelectedTab = Form.TabControl
         Assert.Equal(30.0F, MD2POSITION(1))
+
+        Form.TextBoxSequence.Text = "MD2MOTOR=12 : MD2OFF" & vbCrLf & "MD2MOVE" & vbCrLf
+        Using Boxes As New MessageBoxes()
+            App.Click(Form.ButtonRunSequence)
+            Assert.StartsWith("Sequence Aborted: Sequence Aborted" & vbCrLf & "MD2 Not Enabled", Boxes.Seen.Single())
+        End Using
+        Assert.False(Form.CheckBoxEnabled12.Checked)
+
+        MD2SEQUENCE = "MD2MOTORNAME(2)=AB 'no line end" : MD2POINTER = 1
+        MD2SEQRUN()
+        Assert.Equal("AB", MD2MOTORNAME(2))
     End Sub
 
     <Fact>
@@ -266,6 +288,10 @@ Public Class ParallelPortTests
         MD2TARGET(1) = -2 : MD2MOVE()
         Assert.Equal((Before + 16 - 12 - 3) Mod 8, Phase1())
         Assert.Equal(-2.0F, MD2POSITION(1))
+        MD2MAXSPEED(1) = MD2VELOCITY(0) * 2 : MD2TARGET(1) = 2 : MD2MOVE()
+        Assert.Equal("O", MD2STATUS)
+        Assert.Equal(0.0F, MD2POSITION(1))
+        MD2MAXSPEED(1) = 800
 
         MD2STEPTYPE = "X" : MD2MOVE()
         Assert.Equal("B", MD2STATUS)

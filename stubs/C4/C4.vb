@@ -3,8 +3,9 @@
 ' port (see start.sh). Commands start "!" and the ID ("!!" for any ID) and end with CR, in either
 ' case; a command for another ID gets no answer. Settings answer "a"; a move answers "a", then "o"
 ' when its steps are done at the set speed; a home answers "o"; "i" answers the inputs; "fp", "fd"
-' and "fv" the product, description and version; "fu" enters the bootloader, whose one-letter
-' commands each answer one byte. Every command is appended to a log.
+' and "fv" the product, description and version; other commands get no answer, as on firmware
+' 5; "fu" enters the bootloader, whose one-letter commands each answer one byte. Every command is
+' appended to a log.
 ' Settings (environment): C4_LOG, the log file (c4.log); C4_INPUTS, a file whose first line holds
 ' the input digits (c4.inputs; all off when missing).
 Imports System.Collections.Concurrent
@@ -125,8 +126,6 @@ Module C4
             Dim Motor = CInt(Val(Command.Substring(1))) And 3
             StartMotion(Math.Abs(Position(Motor)) / Speed(Motor))
             Position(Motor) = 0
-        Else
-            Send(vbCr)
         End If
     End Sub
 
