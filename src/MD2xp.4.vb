@@ -9,6 +9,11 @@ Partial Public Class MD2xp
 
         'Set forms and status bits from global values
 
+        ' The box handlers below run MD2ON, MD2OFF and the like when a box changes, and set
+        ' MD2STATUS. The caller's status is put back at the end, so it still shows the caller's
+        ' own result.
+        Dim KeptStatus As String = MD2STATUS
+
         'Set C4 parameter screen
         TextBoxMotorNameM1.Text = MD2MOTORNAME(1) 'Set motor names
         TextBoxMotorNameM2.Text = MD2MOTORNAME(2)
@@ -216,6 +221,7 @@ Partial Public Class MD2xp
             CheckBoxEnabled56.Checked = True
         End If
 
+        MD2STATUS = KeptStatus
     End Sub
 
 End Class

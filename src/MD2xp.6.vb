@@ -616,11 +616,7 @@ Partial Public Class MD2xp
         ' not reported to the next reader.
         GetAsyncKeyState(17) 'this line checks for whether contol is pressed
         MD2SEQRUN()
-        ' SetForms can switch a pair's boxes to match the run, and their handlers set MD2STATUS,
-        ' so the run's own status is put back after it.
-        Dim RunStatus As String = MD2STATUS
         SetForms()
-        MD2STATUS = RunStatus
         ShowStatus(MD2STATUS)
         ' Any status other than "O" means the run stopped early. The message shows the status
         ' text, the position and the command in progress.
@@ -644,9 +640,7 @@ Partial Public Class MD2xp
         ' text, so the caret is placed from the selection's start.
         MD2POINTER = 1
         MD2SEQRUN()
-        Dim RunStatus As String = MD2STATUS
         SetForms()
-        MD2STATUS = RunStatus
         ShowStatus(MD2STATUS)
         If Not MD2STATUS = "O" Then
             MessageBox.Show("Sequence Aborted" & vbNewLine & Me.LabelStatus.Text & vbNewLine & "Location: " & CStr(MD2POINTER) & vbNewLine & "Command: " & MD2COMMAND, "Sequence Aborted", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

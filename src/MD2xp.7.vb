@@ -12,9 +12,7 @@ Partial Public Class MD2xp
         ' SelectionStart counts from 0 while MD2POINTER counts from 1, hence the +1.
         MD2POINTER = TextBoxSequence.SelectionStart + 1
         MD2SEQRUN()
-        Dim RunStatus As String = MD2STATUS
         SetForms()
-        MD2STATUS = RunStatus
         ShowStatus(MD2STATUS)
         ' "O" is normal completion; any other status shows where the run stopped and moves the
         ' caret there.

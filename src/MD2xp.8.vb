@@ -265,11 +265,9 @@ Partial Public Class MD2xp
 
         MD2SEQRUN()
 
-        ' Show the new positions and the status, which SetForms' box handlers would overwrite
+        ' Show the new positions and the status
 
-        Dim RunStatus As String = MD2STATUS
         SetForms()
-        MD2STATUS = RunStatus
         ShowStatus(MD2STATUS)
 
         ' Test the new Status and put up a message if Aborted
