@@ -81,13 +81,13 @@ Partial Public Class MD2xp
     ''' <summary>
     ''' Bound to MouseClick, so a single click copies the full sequence path shown in the label.
     ''' </summary>
-    Private Sub LabelSequenceFile_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelSequenceFile.MouseClick
+    Private Sub LabelSequenceFile_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelSequenceFile.MouseClick
 
         Clipboard.SetText(LabelSequenceFile.Text)
 
     End Sub
 
-    Private Sub LabelParameterFile_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelParameterFile.MouseClick
+    Private Sub LabelParameterFile_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelParameterFile.MouseClick
 
         Clipboard.SetText(LabelParameterFile.Text)
 
@@ -379,7 +379,7 @@ Partial Public Class MD2xp
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonC4.Click
+    Private Sub ButtonC4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles buttonC4.Click
 
         Dim A As String
 

@@ -283,8 +283,8 @@ Partial Module ModuleMD2
 
         Dim FileNum As Int32
         Dim I As Int32
-        Dim UnusedBoolean As Int32
-        Dim UnusedLeftover As String = ""
+        Dim ReservedField As Int32
+        Dim SavedFileName As String = ""
 
         MD2STATUS = "O"
 
@@ -297,7 +297,7 @@ Partial Module ModuleMD2
         FileOpen(FileNum, MD2PARFILE, OpenMode.Input)
 
         ' The first field is read and discarded.
-        Input(FileNum, UnusedLeftover)
+        Input(FileNum, SavedFileName)
         Input(FileNum, MD2HOLD)
         Input(FileNum, MD2INTERRUPTS)
         Input(FileNum, MD2MOTOR)
@@ -317,7 +317,7 @@ Partial Module ModuleMD2
         For I = 1 To 6
             ' Once a check has failed, no further motor records are read.
             If MD2STATUS <> "O" Then Exit For
-            Input(FileNum, UnusedBoolean) 'Reserved for obsolete MD2ENABLED
+            Input(FileNum, ReservedField) 'Reserved for obsolete MD2ENABLED
             Input(FileNum, MD2BACKLASH(I))
             Input(FileNum, MD2HOMEDIR(I))
             Input(FileNum, MD2HOMEOFFSET(I))
