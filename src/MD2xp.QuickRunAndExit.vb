@@ -385,10 +385,6 @@ Partial Public Class MD2xp
 
         Dim I As Integer
 
-        A = ""
-
-        I = 0
-
         Dim myPort As IO.Ports.SerialPort
 
         myPort = New IO.Ports.SerialPort

@@ -5,7 +5,6 @@ Partial Module ModuleMD2
             ' Labels never found point at the script end, so jumps to them finish the sequence.
             MD2SEQLOC(I) = Len(MD2SEQUENCE)
         Next I
-        I = 0
         For I = 1 To Len(MD2SEQUENCE)
             If Mid(MD2SEQUENCE, I, 1) = "$" Then
                 ' The two characters after "$" give the label number 0 to 99, and the loop skips
@@ -16,7 +15,7 @@ Partial Module ModuleMD2
         Next I
     End Sub
     Public Function MD2SEQGETLOCATION(ByVal L As String) As Integer
-        Return MD2SEQLOC(CInt(Trim(CStr(Val(L.Replace("$", ""))))))
+        Return MD2SEQLOC(CInt(Val(L.Replace("$", ""))))
     End Function
     Public Sub MD2SEQRUNPARS()
         MD2VALUE = ""

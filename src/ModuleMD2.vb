@@ -174,7 +174,6 @@ MD2FILEERROR:
         MD2STATUS = "O"
         Dim MD2MOVETYPE1 As String
         Dim MD2MOTOR1, MD2MOTOR2, MD2HOLD1, MD2ANGLE, MD2END As Integer
-        Dim MD2MOTION1, MD2MOTION2 As Single
         Dim MD2ANGLER, MD2CNTRX, MD2CNTRY, MD2SLOPE1, MD2SLOPE2, MD2MAXSPEED1, MD2MAXSPEED2 As Single
         If MD2MOTOR = 12 Then
             MD2MOTOR1 = 1
@@ -292,10 +291,10 @@ MD2FILEERROR:
     Public Sub MD2HOME()
 
         Dim TEMPPORT As Integer
-        Dim MD2MASK, MD2KEEP, MD2SENSE, MD2BYTE, MD2DIR, MD2TIMER As Integer
-        Dim MD2FILE, MD2DELAY1, MD2MOVES, MD2MOVES1, MD2START, MD2CENTER As Long
+        Dim MD2MASK, MD2KEEP, MD2SENSE, MD2BYTE, MD2DIR As Integer
+        Dim MD2FILE, MD2DELAY1, MD2MOVES, MD2MOVES1 As Long
         Dim MD2STEPPATTERNPRCNT As Single
-        Dim KEY1, KEY2 As String
+        Dim KEY2 As String
         ' Status codes: E pair not enabled, B bad motor or step type, P port error, C not
         ' calibrated, K Ctrl abort, O success.
         MD2STATUS = "E"
