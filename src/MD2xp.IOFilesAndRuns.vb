@@ -611,10 +611,10 @@ Partial Public Class MD2xp
         ' shown in the message.
         MD2POINTER = 1
 
-        ' 17 is the Win32 virtual-key code for Ctrl. The result is thrown away; the call only
+        ' Keys.ControlKey is the virtual-key code for Ctrl. The result is thrown away; the call only
         ' clears the key's "pressed since last call" bit, so a Ctrl press from before the run is
         ' not reported to the next reader.
-        GetAsyncKeyState(17) 'this line checks for whether contol is pressed
+        GetAsyncKeyState(Keys.ControlKey) 'this line checks for whether contol is pressed
         MD2SEQRUN()
         SetForms()
         ShowStatus(MD2STATUS)

@@ -147,9 +147,9 @@ Partial Module ModuleMD2
                     ' exception lands in the Catch and sets "P".
                     MD2C4COM12.ReadTo("a")
                     Do
-                        ' The high bit of GetAsyncKeyState(&H11) means Ctrl is down now. The "a"
+                        ' The high bit of GetAsyncKeyState means Ctrl is down now. The "a"
                         ' command is sent to the board before returning.
-                        If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
+                        If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then
                             MD2STATUS = "K"
                             MD2C4COM12.Write("!" & MD2C4ID12 & "a" & vbCr)
                             Return
@@ -170,7 +170,7 @@ Partial Module ModuleMD2
                     MD2C4COM34.Write(s)
                     MD2C4COM34.ReadTo("a")
                     Do
-                        If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
+                        If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then
                             MD2STATUS = "K"
                             MD2C4COM34.Write("!" & MD2C4ID34 & "a" & vbCr)
                             Return
@@ -189,7 +189,7 @@ Partial Module ModuleMD2
                     MD2C4COM56.Write(s)
                     MD2C4COM56.ReadTo("a")
                     Do
-                        If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
+                        If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then
                             MD2STATUS = "K"
                             MD2C4COM56.Write("!" & MD2C4ID56 & "a" & vbCr)
                             Return
@@ -444,13 +444,13 @@ Partial Module ModuleMD2
                 ACCELERR = ACCELRATEX2 - BASEACCEL
             End If
         End If
-        If GetAsyncKeyState(&H11) Then
+        If GetAsyncKeyState(Keys.ControlKey) Then
         End If
         MD2STATUS = "O"
         While a
             ' Ctrl is polled on every step, so a stop takes effect within one step. Position is
             ' not rolled back.
-            If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then MD2STATUS = "K" : Exit While
+            If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then MD2STATUS = "K" : Exit While
             ' And 7 wraps the pattern pointer both ways. Stepping back from 0 gives -1 And 7 = 7.
             MD2PATPTR(x) = (MD2PATPTR(x) + m) And 7
             outbyte = MD2STPPAT(MD2PATPTR(x)) And q

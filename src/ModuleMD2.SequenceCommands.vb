@@ -340,12 +340,12 @@ Partial Module ModuleMD2
             If Val(Right(MD2CMD, Len(MD2CMD) - 5)) = 0 Then
                 'infinit sleep is zero seconds... waits for ctrl key to be pressed (used in debug only)
                 Do
-                Loop Until GetAsyncKeyState(17)
-                ' Waiting for the Ctrl key (virtual key 17) to be released as well keeps one press
+                Loop Until GetAsyncKeyState(Keys.ControlKey)
+                ' Waiting for the Ctrl key to be released as well keeps one press
                 ' from also satisfying a following zero-length SLEEP. A non-numeric argument gives
                 ' Val 0 and also lands in this key wait.
                 Do
-                Loop While GetAsyncKeyState(17)
+                Loop While GetAsyncKeyState(Keys.ControlKey)
 
             Else
 

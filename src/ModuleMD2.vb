@@ -323,10 +323,10 @@ MD2FILEERROR:
                         MD2C4COM12.Write("!" & MD2C4ID12 & "h" & MD2MOTOR + 2 & vbCr)
                     End If
 
-                    ' Waits for the controller's "o". &H11 is Ctrl, and &H8000 means it is held
+                    ' Waits for the controller's "o". &H8000 means Ctrl is held
                     ' now. Ctrl sends "a" and leaves with status K without zeroing the position.
                     Do
-                        If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
+                        If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then
                             MD2STATUS = "K"
                             MD2C4COM12.Write("a")
                             Exit Sub
@@ -362,7 +362,7 @@ MD2FILEERROR:
                     End If
 
                     Do
-                        If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
+                        If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then
                             MD2STATUS = "K"
                             MD2C4COM34.Write("a")
                             Exit Sub
@@ -398,7 +398,7 @@ MD2FILEERROR:
                     End If
 
                     Do
-                        If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
+                        If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then
                             MD2STATUS = "K"
                             MD2C4COM56.Write("a")
                             Exit Sub
@@ -518,12 +518,12 @@ MD2ADC:
         Else
             MD2DIR = 1
         End If
-        If GetAsyncKeyState(&H11) <> 0 Then
+        If GetAsyncKeyState(Keys.ControlKey) <> 0 Then
         End If
         ' Steps in the home direction while the sense bit is set. The bit reads 0 once the switch
         ' is reached.
         Do While (Inp(TEMPPORT + 1) And MD2SENSE) <> 0
-            If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
+            If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then
                 MD2STATUS = "K"
                 Exit Do
             End If
@@ -542,7 +542,7 @@ MD2ADC:
         ' Backs off the opposite way until the sense bit is set again. After a Ctrl abort
         ' (status K) neither this nor the offset runs, and the position is not zeroed.
         Do While (Inp(TEMPPORT + 1) And MD2SENSE) = 0 And MD2STATUS <> "K"
-            If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
+            If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then
                 MD2STATUS = "K"
                 Exit Do
             End If
@@ -557,7 +557,7 @@ MD2ADC:
         ' unit is 300 steps.
         MD2MOVES = Int(MD2HOMEOFFSET(MD2MOTOR) * MD2UNITS(MD2MOTOR))
         Do While MD2MOVES <> 0 And MD2STATUS <> "K"
-            If (GetAsyncKeyState(&H11) And &H8000) = &H8000 Then
+            If (GetAsyncKeyState(Keys.ControlKey) And &H8000) = &H8000 Then
                 MD2STATUS = "K"
                 Exit Do
             End If
