@@ -22,7 +22,6 @@ Public Class FormGrid
     Private Sub ButtonGridMove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGridMove.Click
 
         Dim S As String
-        S = ""
 
         S = "'Grid Move" & vbCrLf
         Me.Cursor = Cursors.WaitCursor
