@@ -16,10 +16,9 @@ Partial Module ModuleMD2
                     Out(MD2PORT12 + 2, 4)
                     Dim StartTime As Single
                     ' Timer counts seconds as a Single, so this busy-waits about 0.2 s between the
-                    ' two control-register writes. Past midnight Timer starts again from 0, so a day
-                    ' is added to it then.
+                    ' two control-register writes, also across midnight.
                     StartTime = Microsoft.VisualBasic.Timer + 0.2
-                    Do Until Microsoft.VisualBasic.Timer + If(Microsoft.VisualBasic.Timer < StartTime - 0.2, 86400, 0) > StartTime
+                    Do Until MD2TIMERFROM(StartTime - 0.2) > StartTime
                     Loop
                     Out(MD2PORT12 + 2, 12)
                     MD2ENABLED12 = 0
@@ -105,7 +104,7 @@ Partial Module ModuleMD2
                     Out(MD2PORT34 + 2, 4)
                     Dim StartTime As Single
                     StartTime = Microsoft.VisualBasic.Timer + 0.2
-                    Do Until Microsoft.VisualBasic.Timer + If(Microsoft.VisualBasic.Timer < StartTime - 0.2, 86400, 0) > StartTime
+                    Do Until MD2TIMERFROM(StartTime - 0.2) > StartTime
                     Loop
                     Out(MD2PORT34 + 2, 12)
                     MD2ENABLED34 = 0
@@ -181,7 +180,7 @@ Partial Module ModuleMD2
                     Out(MD2PORT56 + 2, 4)
                     Dim StartTime As Single
                     StartTime = Microsoft.VisualBasic.Timer + 0.2
-                    Do Until Microsoft.VisualBasic.Timer + If(Microsoft.VisualBasic.Timer < StartTime - 0.2, 86400, 0) > StartTime
+                    Do Until MD2TIMERFROM(StartTime - 0.2) > StartTime
                     Loop
                     Out(MD2PORT56 + 2, 12)
                     MD2ENABLED56 = 0

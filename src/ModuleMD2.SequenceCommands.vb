@@ -352,10 +352,10 @@ Partial Module ModuleMD2
                 'Set tempTime At
                 MD2TIMETEMP = Microsoft.VisualBasic.Timer
                 ' Timer counts seconds since midnight. For example, "SLEEP2.5" spins until Timer
-                ' passes the start value plus 2.5, blocking this thread the whole time. Past
-                ' midnight Timer starts again from 0, so a day is added to it then.
+                ' passes the start value plus 2.5, blocking this thread the whole time, also
+                ' across midnight.
                 Do
-                Loop Until Microsoft.VisualBasic.Timer + If(Microsoft.VisualBasic.Timer < MD2TIMETEMP, 86400, 0) > (MD2TIMETEMP + Val(Right(MD2CMD, Len(MD2CMD) - 5)))
+                Loop Until MD2TIMERFROM(MD2TIMETEMP) > (MD2TIMETEMP + Val(Right(MD2CMD, Len(MD2CMD) - 5)))
 
             End If
             MD2STATUS = "O" 'reset the sequence pointer to see if we have another command here...

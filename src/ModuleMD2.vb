@@ -39,6 +39,16 @@ Partial Module ModuleMD2
     Public MD2C4COM12, MD2C4COM34, MD2C4COM56 As New IO.Ports.SerialPort
 
     ''' <summary>
+    ''' Timer, the seconds since midnight, counted on past midnight for a wait that began at
+    ''' MD2TIMESTART: once Timer has started again from 0, a day is added to it.
+    ''' </summary>
+    Public Function MD2TIMERFROM(ByVal MD2TIMESTART As Single) As Double
+        Dim MD2NOW As Double = Microsoft.VisualBasic.Timer
+        If MD2NOW < MD2TIMESTART Then MD2NOW = MD2NOW + 86400
+        Return MD2NOW
+    End Function
+
+    ''' <summary>
     ''' Builds the 63-entry step delay and velocity table and writes it as "delay,velocity" lines to
     ''' MD2CALFILE, which defaults to MD2xp.cal.
     ''' </summary>
