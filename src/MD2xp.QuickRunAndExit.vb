@@ -401,8 +401,8 @@ Partial Public Class MD2xp
 
         myPort.Open()
 
-        ' The port is closed however the test ends, so a later click can open it again.
         myPort.ReadTimeout = 1000
+        ' The port is closed however the test ends, so a later click can open it again.
         Try
 
             ' Sends ESC, waits 100 ms, then discards input, so the version reply below isn't mixed
