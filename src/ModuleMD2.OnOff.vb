@@ -14,11 +14,11 @@ Partial Module ModuleMD2
             Else
                 If MD2PORT12 <> 0 Then
                     Out(MD2PORT12 + 2, 4)
-                    Dim StartTime As Single
-                    ' Timer counts seconds as a Single, so this busy-waits about 0.2 s between the
-                    ' two control-register writes, also across midnight.
-                    StartTime = Microsoft.VisualBasic.Timer + 0.2
-                    Do Until MD2TIMERFROM(StartTime - 0.2) > StartTime
+                    Dim StartTime As Double
+                    ' Timer counts seconds since midnight, and the start is kept as read, so this busy-waits
+                    ' about 0.2 s between the two control-register writes, also across midnight.
+                    StartTime = Microsoft.VisualBasic.Timer
+                    Do Until MD2TIMERFROM(StartTime) > StartTime + 0.2
                     Loop
                     Out(MD2PORT12 + 2, 12)
                     MD2ENABLED12 = 0
@@ -102,9 +102,9 @@ Partial Module ModuleMD2
             Else
                 If MD2PORT34 <> 0 Then
                     Out(MD2PORT34 + 2, 4)
-                    Dim StartTime As Single
-                    StartTime = Microsoft.VisualBasic.Timer + 0.2
-                    Do Until MD2TIMERFROM(StartTime - 0.2) > StartTime
+                    Dim StartTime As Double
+                    StartTime = Microsoft.VisualBasic.Timer
+                    Do Until MD2TIMERFROM(StartTime) > StartTime + 0.2
                     Loop
                     Out(MD2PORT34 + 2, 12)
                     MD2ENABLED34 = 0
@@ -178,9 +178,9 @@ Partial Module ModuleMD2
             Else
                 If MD2PORT56 <> 0 Then
                     Out(MD2PORT56 + 2, 4)
-                    Dim StartTime As Single
-                    StartTime = Microsoft.VisualBasic.Timer + 0.2
-                    Do Until MD2TIMERFROM(StartTime - 0.2) > StartTime
+                    Dim StartTime As Double
+                    StartTime = Microsoft.VisualBasic.Timer
+                    Do Until MD2TIMERFROM(StartTime) > StartTime + 0.2
                     Loop
                     Out(MD2PORT56 + 2, 12)
                     MD2ENABLED56 = 0

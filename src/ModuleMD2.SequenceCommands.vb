@@ -349,13 +349,13 @@ Partial Module ModuleMD2
 
             Else
 
-                'Set tempTime At
-                MD2TIMETEMP = Microsoft.VisualBasic.Timer
+                'Set the start time
+                Dim MD2SLEEPSTART As Double = Microsoft.VisualBasic.Timer
                 ' Timer counts seconds since midnight. For example, "SLEEP2.5" spins until Timer
                 ' passes the start value plus 2.5, blocking this thread the whole time, also
                 ' across midnight.
                 Do
-                Loop Until MD2TIMERFROM(MD2TIMETEMP) > (MD2TIMETEMP + Val(Right(MD2CMD, Len(MD2CMD) - 5)))
+                Loop Until MD2TIMERFROM(MD2SLEEPSTART) > (MD2SLEEPSTART + Val(Right(MD2CMD, Len(MD2CMD) - 5)))
 
             End If
             MD2STATUS = "O" 'reset the sequence pointer to see if we have another command here...

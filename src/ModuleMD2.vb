@@ -40,9 +40,10 @@ Partial Module ModuleMD2
 
     ''' <summary>
     ''' Timer, the seconds since midnight, counted on past midnight for a wait that began at
-    ''' MD2TIMESTART: once Timer has started again from 0, a day is added to it.
+    ''' MD2TIMESTART: once Timer has started again from 0, a day is added to it. The start must be
+    ''' a Timer reading kept as a Double; rounded to a Single it can lie above a later Timer.
     ''' </summary>
-    Public Function MD2TIMERFROM(ByVal MD2TIMESTART As Single) As Double
+    Public Function MD2TIMERFROM(ByVal MD2TIMESTART As Double) As Double
         Dim MD2NOW As Double = Microsoft.VisualBasic.Timer
         If MD2NOW < MD2TIMESTART Then MD2NOW = MD2NOW + 86400
         Return MD2NOW

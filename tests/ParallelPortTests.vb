@@ -25,6 +25,24 @@ Public Class ParallelPortTests
         Assert.Equal("", Form.LabelStatus.Text)
     End Sub
 
+    ''' <summary>
+    ''' A Single start read from Timer lies above a later Timer about every other time, and the
+    ''' wait then took it for midnight and ended at once. Ten runs of each wait all take their time.
+    ''' </summary>
+    <Fact>
+    Public Sub SleepAndSwitchOffWaitTheirTimeEveryRun()
+        Form.TextBoxSequence.Text = "SLEEP0.2"
+        For Run = 1 To 10
+            Dim Watch = Stopwatch.StartNew()
+            App.Click(Form.ButtonRunSequence)
+            Assert.True(Watch.ElapsedMilliseconds >= 200, "SLEEP0.2 took " & Watch.ElapsedMilliseconds & " ms")
+            Watch = Stopwatch.StartNew()
+            Form.CheckBoxEnabled12.Checked = False
+            Assert.True(Watch.ElapsedMilliseconds >= 200, "switch-off took " & Watch.ElapsedMilliseconds & " ms")
+            Form.CheckBoxEnabled12.Checked = True
+        Next
+    End Sub
+
     <Fact>
     Public Sub StandbyOnAndOff()
         Form.CheckBoxStandby12.Checked = True
